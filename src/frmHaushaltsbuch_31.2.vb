@@ -1,0 +1,4 @@
+Partial Public Class frmHaushaltsbuch_31
+    Inherits System.Windows.Forms.Form
+
+End Class
