@@ -90,7 +90,7 @@ Module mdlDateiInOut
 
         ' A missing file leaves Kat unchanged, and an empty file does too, since the array is
         ' never reset before reading.
-        If Not IO.File.Exists(Path) Then Exit Sub
+        If Dir(Path) = "" Then Exit Sub
 
         Dim fs As New IO.FileStream(Path, IO.FileMode.Open, IO.FileAccess.Read)
         Dim br As New IO.BinaryReader(fs)

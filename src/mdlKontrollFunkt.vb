@@ -69,7 +69,7 @@ Module mdlKontrollFunkt
             ' The reader is closed before File.Delete, because the open stream keeps the file in
             ' use.
             Input.Close()
-            File.Delete("Source\HBDaten\" & Dateiname)
+            Kill("Source\HBDaten\" & Dateiname)
         Finally
             Input.Close()
         End Try
@@ -85,7 +85,7 @@ Module mdlKontrollFunkt
                 Input.ReadString()
             Catch ex As EndOfStreamException
                 Input.Close()
-                File.Delete("Source\HBDaten\" & Dateiname)
+                Kill("Source\HBDaten\" & Dateiname)
             Finally
                 Input.Close()
             End Try

@@ -1,6 +1,22 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
+''' <summary>The main window's own jobs, each through the window that Main runs.</summary>
 Public Class HauptfensterTests
+
+    Friend Shared ReadOnly Sep As String = Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator
+    Friend Shared ReadOnly Monat As String = Today.Year & "_" & Today.Month & ".hb"
+
+    Friend Shared Function Betrag(ByVal Wert As Single) As String
+        Return Format(Wert, "0.00")
+    End Function
+
+    Friend Shared Function Zeile(ByVal Kategorie As String, ByVal Wert As Single, Optional ByVal Waehrung As String = "EUR") As String()
+        Return {Kategorie, "", CStr(Today), CStr(Wert), Waehrung}
+    End Function
+
+    Friend Shared Function Logo(ByVal h As frmHaushaltsbuch_31, ByVal Index As Integer) As Color
+        Return CType(h.ImgListLogo.Images(Index), Bitmap).GetPixel(9, 9)
+    End Function
 
     <Fact>
     Public Sub Start_ZeigtEurNullsummenUndSperrtDieVollversion()
@@ -13,7 +29,7 @@ Public Class HauptfensterTests
                          Assert.Equal("EUR", Waehr.Text)
                      Next
                      For Each Summe As Label In {h.lblTabEinSumme, h.lblTabAusFixSumme, h.lblTabAusVarSumme, h.lblGesEin, h.lblGesAus, h.lblGesUebersch}
-                         Assert.Equal(Format(0, "0.00"), Summe.Text)
+                         Assert.Equal(Betrag(0), Summe.Text)
                      Next
                      Assert.Equal(Logo(h, 0), CType(h.picLogoHaupt.Image, Bitmap).GetPixel(9, 9))
                      Assert.False(h.mnuEinkListe.Enabled)
@@ -22,8 +38,183 @@ Public Class HauptfensterTests
         End Using
     End Sub
 
-    Friend Shared Function Logo(ByVal h As frmHaushaltsbuch_31, ByVal Index As Integer) As Color
-        Return CType(h.ImgListLogo.Images(Index), Bitmap).GetPixel(9, 9)
-    End Function
+    <Fact>
+    Public Sub Einnahme_GibtZeileSummenUndStandardwert()
+        Using p As New Programm(Sub(q) Kat_Write({Programm.Kategorie("Gehalt", 0, "Grundgehalt", "Bonus")}, "Source\KategEin.hb"))
+            p.Tu(Sub()
+                     Dim h As frmHaushaltsbuch_31 = p.Haupt
+                     Assert.Equal("Gehalt", h.cmbEinKat.Text)
+                     Assert.Equal("Grundgehalt", h.cmbEinUntKat.Text)
+                     Programm.Tippe(h.txtEinBetrag, "1a2" & Sep & "5" & Sep & "0")
+                     Assert.Equal("12" & Sep & "50", h.txtEinBetrag.Text)
+                     Programm.Taste(h.txtEinBetrag, ChrW(13))
+
+                     Dim R As DataRow = TabelleEinnahmen.Rows(0)
+                     Assert.Equal({"Gehalt", "Grundgehalt", Betrag(12.5), "EUR"}, {R("Kategorie"), R("Unterkategorie"), R("Betrag"), R("Waehrung")})
+                     Assert.Equal(Betrag(12.5), h.lblTabEinSumme.Text)
+                     Assert.Equal(Betrag(12.5), h.lblGesEin.Text)
+                     Assert.Equal(Betrag(12.5), h.lblGesUebersch.Text)
+                     Assert.Equal(12.5!, JahresUebersicht(Today.Month - 1).SummeEin)
+                     Assert.Equal("", h.txtEinBetrag.Text)
+                     ' The amount became the subcategory's default and comes back with it.
+                     h.cmbEinUntKat.SelectedIndex = 1
+                     Assert.Equal("", h.txtEinBetrag.Text)
+                     h.cmbEinUntKat.SelectedIndex = 0
+                     Assert.Equal(Betrag(12.5), h.txtEinBetrag.Text)
+                 End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Einnahme_BetragNullWirdVerworfen()
+        Using p As New Programm()
+            p.Tu(Sub()
+                     p.Haupt.cmbEinKat.Text = "Gehalt"
+                     p.Haupt.txtEinBetrag.Text = "0" & Sep & "00"
+                     Programm.Taste(p.Haupt.txtEinBetrag, ChrW(13))
+                     Assert.Equal(0, TabelleEinnahmen.Rows.Count)
+                     Assert.Equal("", p.Haupt.txtEinBetrag.Text)
+                 End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Ausgaben_FixMitStandardwertUndVariabel()
+        Using p As New Programm(Sub(q)
+                                    Kat_Write({Programm.Kategorie("Miete", 500)}, "Source\KategAusFix.hb")
+                                    Kat_Write({Programm.Kategorie("Lebensmittel", 0)}, "Source\KategAusVar.hb")
+                                End Sub)
+            p.Tu(Sub()
+                     Dim h As frmHaushaltsbuch_31 = p.Haupt
+                     Assert.Equal("Miete", h.cmbAusKat.Text)
+                     Assert.Equal(Betrag(500), h.txtAusBetrag.Text)
+                     Programm.Taste(h.txtAusBetrag, ChrW(13))
+                     Assert.Equal(1, TabelleAusgabenFix.Rows.Count)
+                     Assert.Equal(Betrag(500), h.lblTabAusFixSumme.Text)
+
+                     h.rdbAusVar.PerformClick()
+                     Assert.Equal("Lebensmittel", h.cmbAusKat.Text)
+                     Assert.Equal("", h.txtAusBetrag.Text)
+                     h.txtAusBetrag.Text = "20"
+                     Programm.Taste(h.txtAusBetrag, ChrW(13))
+                     Assert.Equal("Lebensmittel", TabelleAusgabenVar.Rows(0)("Kategorie"))
+                     Assert.Equal(2, h.tabTabelle.SelectedIndex)
+                     Assert.Equal(Betrag(20), h.lblTabAusVarSumme.Text)
+                     Assert.Equal(Betrag(520), h.lblGesAus.Text)
+                     Assert.Equal(Betrag(-520), h.lblGesUebersch.Text)
+                     Assert.Equal(Color.Red, h.lblGesUebersch.ForeColor)
+                 End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Entfernen_FragtUndNeinLaesstDieTabelle()
+        Using p As New Programm(Sub(q) q.Monatsdatei("E_" & Monat, Zeile("Gehalt", 100), Zeile("Bonus", 50)))
+            p.Tu(Sub() Programm.Klick(p.Haupt.grdEin, 0, MouseButtons.Right))
+            p.Beginne(Sub() p.Haupt.cmdTabEinEntf.PerformClick())
+            Assert.Equal("Haushaltsbuch 3.1", p.Meldung(DialogResult.No))
+            p.Tu(Sub()
+                     Assert.Equal(2, TabelleEinnahmen.Rows.Count)
+                     Assert.False(p.Haupt.grdEin.IsSelected(0))
+                     Programm.Klick(p.Haupt.grdEin, 0, MouseButtons.Right)
+                 End Sub)
+            p.Beginne(Sub() p.Haupt.cmdTabEinEntf.PerformClick())
+            p.Meldung(DialogResult.Yes)
+            p.Tu(Sub()
+                     Assert.Equal("Gehalt", TabelleEinnahmen.Rows.Cast(Of DataRow).Single()("Kategorie"))
+                     Assert.Equal(Betrag(100), p.Haupt.lblTabEinSumme.Text)
+                     Assert.Equal(Betrag(100), p.Haupt.lblGesUebersch.Text)
+                 End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Zwischensumme_SammeltRechtsGeklickteZeilen()
+        Using p As New Programm(Sub(q) q.Monatsdatei("AV_" & Monat, Zeile("Kino", 12), Zeile("Brot", 3), Zeile("Obst", 5)))
+            p.Tu(Sub()
+                     p.Haupt.tabTabelle.SelectedIndex = 2
+                     Programm.Klick(p.Haupt.grdAusVar, 0, MouseButtons.Right)
+                     Programm.Klick(p.Haupt.grdAusVar, 2, MouseButtons.Right)
+                     Assert.Equal(Betrag(8), p.Haupt.lblTabAusVarZwischenSumme.Text)
+                     Programm.Klick(p.Haupt.grdAusVar, 1, MouseButtons.Left)
+                     Assert.Equal(Betrag(0), p.Haupt.lblTabAusVarZwischenSumme.Text)
+                 End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub UnbekannteWaehrung_ZeigtUeberallFehler()
+        Using p As New Programm(Sub(q) q.Monatsdatei("E_" & Monat, Zeile("Gehalt", 100, "XYZ")))
+            p.Meldung(DialogResult.OK)
+            p.Tu(Sub()
+                     Dim h As frmHaushaltsbuch_31 = p.Haupt
+                     For Each Summe As Label In {h.lblTabEinSumme, h.lblTabAusFixSumme, h.lblTabAusVarSumme, h.lblGesEin, h.lblGesAus, h.lblGesUebersch}
+                         Assert.Equal("Fehler", Summe.Text)
+                     Next
+                     Programm.Klick(h.grdEin, 0, MouseButtons.Right)
+                     Assert.Equal("Fehler", h.lblTabEinZwischenSumme.Text)
+                 End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Datumswechsel_SchreibtUndLiestMonatUndJahr()
+        Dim AndererMonat As Date = If(Today.Month = 1, Today.AddMonths(1), Today.AddMonths(-1))
+        Using p As New Programm(Sub(q) q.Monatsdatei("E_" & Monat, Zeile("Gehalt", 100)))
+            p.Tu(Sub()
+                     Dim h As frmHaushaltsbuch_31 = p.Haupt
+                     h.cmbEinKat.Text = "Bonus"
+                     h.txtEinBetrag.Text = "50"
+                     Programm.Taste(h.txtEinBetrag, ChrW(13))
+                     h.dtpDatum.Value = AndererMonat
+                     Assert.Equal(0, TabelleEinnahmen.Rows.Count)
+                     Assert.Equal(Betrag(0), h.lblGesEin.Text)
+                     h.dtpDatum.Value = Today
+                     Assert.Equal(2, TabelleEinnahmen.Rows.Count)
+                     Assert.Equal(Betrag(150), h.lblGesEin.Text)
+
+                     h.dtpDatum.Value = Today.AddYears(1)
+                     Assert.Equal(0!, JahresUebersicht(Today.Month - 1).SummeEin)
+                     h.dtpDatum.Value = Today
+                     Assert.Equal(150.0!, JahresUebersicht(Today.Month - 1).SummeEin)
+                 End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Beenden_SchreibtAllesUndDerNaechsteStartZeigtEs()
+        Using p As New Programm(Sub(q) Kat_Write({Programm.Kategorie("Gehalt", 0)}, "Source\KategEin.hb"))
+            p.Tu(Sub()
+                     p.Haupt.txtEinBetrag.Text = "75"
+                     Programm.Taste(p.Haupt.txtEinBetrag, ChrW(13))
+                 End Sub)
+            p.Beende()
+            Assert.True(IO.File.Exists(p.Datei("HBDaten/E_" & Monat)))
+            Assert.False(IO.File.Exists(p.Datei("HBDaten/AF_" & Monat)))
+            Assert.False(IO.File.Exists(p.Datei("HBDaten/AV_" & Monat)))
+
+            KategEin = Nothing
+            p.Starte()
+            p.Tu(Sub()
+                     Assert.Equal("Gehalt", p.Haupt.cmbEinKat.Text)
+                     Assert.Equal(Betrag(75), p.Haupt.txtEinBetrag.Text)
+                     Assert.Equal("Gehalt", TabelleEinnahmen.Rows(0)("Kategorie"))
+                     Assert.Equal(Betrag(75), p.Haupt.lblGesEin.Text)
+                 End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Info_OeffnetDasInfofenster()
+        Using p As New Programm()
+            p.Tu(Sub() p.Haupt.mnuInfo.PerformClick())
+            Dim Info As frmInfo = p.Fenster(Of frmInfo)()
+            p.Tu(Sub()
+                     Assert.Equal("Haushaltsbuch 3.1", Info.lblName.Text)
+                     Info.cmdOK.PerformClick()
+                     Assert.False(Info.Visible)
+                 End Sub)
+        End Using
+    End Sub
 
 End Class

@@ -5,7 +5,7 @@ Imports System.Threading
 ''' directory, and frmHaushaltsbuch_31.Main on its own UI thread. The test thread plays the user:
 ''' it acts on the windows through Invoke and answers the modal windows the program opens.
 ''' </summary>
-Public NotInheritable Class Programm
+Friend NotInheritable Class Programm
     Implements IDisposable
 
     Public ReadOnly Ordner As String
@@ -13,8 +13,11 @@ Public NotInheritable Class Programm
     Public ReadOnly Fehler As New List(Of Exception)
     Private ReadOnly AltesVerzeichnis As String = Environment.CurrentDirectory
     Private UiThread As Thread
+    Private Bereit As Boolean
 
-    Public Sub New()
+    ''' <param name="Vorher">Runs in the fresh working directory before the program starts, e.g.
+    ''' to write the files that the program reads at its start.</param>
+    Public Sub New(Optional ByVal Vorher As Action(Of Programm) = Nothing)
         Ordner = IO.Path.Combine(IO.Path.GetTempPath(), "hb31_" & Guid.NewGuid().ToString("N"))
         Kopiere(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Source"), IO.Path.Combine(Ordner, "Source"))
         IO.Directory.CreateDirectory(IO.Path.Combine(Ordner, "Source", "HBDaten"))
@@ -22,6 +25,7 @@ Public NotInheritable Class Programm
         ' Kat_ReadIn keeps the arrays when there is no file, so a fresh folder starts without the
         ' categories of an earlier test.
         KategEin = Nothing : KategAusFix = Nothing : KategAusVar = Nothing
+        If Vorher IsNot Nothing Then Vorher(Me)
         Starte()
     End Sub
 
@@ -31,23 +35,32 @@ Public NotInheritable Class Programm
         End Get
     End Property
 
-    ''' <summary>Runs Main; returns once the main window has loaded.</summary>
+    ''' <summary>
+    ''' Runs Main; returns once its message loop is idle, that is after Load, or while a window
+    ''' that Load opened waits for an answer.
+    ''' </summary>
     Public Sub Starte()
         FormHaupt = Nothing
+        Bereit = False
         UiThread = New Thread(Sub()
                                   AddHandler Application.ThreadException, AddressOf Merke
+                                  AddHandler Application.Idle, AddressOf Leerlauf
                                   frmHaushaltsbuch_31.Main()
                               End Sub)
         UiThread.SetApartmentState(ApartmentState.STA)
         UiThread.Start()
-        Warte(Function() FormHaupt IsNot Nothing AndAlso FormHaupt.IsHandleCreated)
-        Tu(Sub() Application.DoEvents())
+        Warte(Function() Bereit)
     End Sub
+
 
     ''' <summary>Closes the main window (Datei > Beenden) and waits for Main to return.</summary>
     Public Sub Beende()
         Tu(Sub() FormHaupt.mnuBeenden.PerformClick())
         Assert.True(UiThread.Join(20000), "Main did not return")
+        ' The process would end here: its finalizers close what the program left open.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+
     End Sub
 
     Public Sub Tu(ByVal Aktion As Action)
@@ -101,7 +114,49 @@ Public NotInheritable Class Programm
         Warte(Function() Hole(Function() FormHaupt.mnuEinkListe.Enabled))
     End Sub
 
-    Public Function Datei(ByVal Name As String) As String
+    ''' <summary>A key typed into a control, as its KeyPress handlers see it (UI thread).</summary>
+    Public Shared Sub Taste(ByVal Ziel As Control, ByVal Zeichen As Char)
+        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Ziel, {New KeyPressEventArgs(Zeichen)})
+    End Sub
+
+    ''' <summary>Types text at the end of a text box, one character at a time (UI thread).</summary>
+    Public Shared Sub Tippe(ByVal Ziel As TextBox, ByVal Text As String)
+        For Each Zeichen As Char In Text
+            Ziel.SelectionStart = Ziel.TextLength
+            Ziel.SelectedText = Zeichen
+        Next
+    End Sub
+
+    ''' <summary>A mouse click on a row of a grid (UI thread).</summary>
+
+    Public Shared Sub Klick(ByVal Grid As DataGrid, ByVal Zeile As Integer, ByVal Maustaste As MouseButtons, Optional ByVal Spalte As Integer = 0)
+        Dim Zelle As Rectangle = Grid.GetCellBounds(Zeile, Spalte)
+        GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New MouseEventArgs(Maustaste, 1, Zelle.X + 2, Zelle.Y + 2, 0)})
+    End Sub
+
+    ''' <summary>A category as the options dialog makes it: the subcategories end with "break".</summary>
+    Public Shared Function Kategorie(ByVal Name As String, ByVal Standardwert As Single, ByVal ParamArray Unterkategorien() As String) As Kateg
+        Dim k As Kateg
+        k.Name = Name
+        k.UnterKateg = Unterkategorien.Concat({"break"}).ToArray()
+        ReDim k.DefWert(UBound(k.UnterKateg))
+        k.DefWert(0) = Standardwert
+        Return k
+    End Function
+
+    ''' <summary>A month file in the program's format: category, subcategory, date, amount, currency.</summary>
+    Public Sub Monatsdatei(ByVal Name As String, ByVal ParamArray Zeilen()() As String)
+        Using bw As New IO.BinaryWriter(IO.File.Create(Datei(IO.Path.Combine("HBDaten", Name))))
+            For Each Zeile As String() In Zeilen
+                For Each Feld As String In Zeile
+                    bw.Write(Feld)
+                Next
+            Next
+        End Using
+    End Sub
+
+    Public Function Datei(
+ByVal Name As String) As String
         Return IO.Path.Combine(Ordner, "Source", Name)
     End Function
 
@@ -111,6 +166,10 @@ Public NotInheritable Class Programm
             If Now > Ende Then Throw New TimeoutException("waited in vain")
             Thread.Sleep(50)
         Loop
+    End Sub
+
+    Private Sub Leerlauf(ByVal sender As Object, ByVal e As EventArgs)
+        Bereit = True
     End Sub
 
     Private Sub Merke(ByVal sender As Object, ByVal e As ThreadExceptionEventArgs)
@@ -129,12 +188,14 @@ Public NotInheritable Class Programm
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If UiThread.IsAlive Then
-            For Each Offen As Form In Hole(Function() Application.OpenForms.Cast(Of Form)().Reverse().ToList())
+            For Each Offen As Form In Hole(Function() Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot FormHaupt).Reverse().ToList())
                 Tu(Sub() Offen.Close())
             Next
+            Tu(Sub() FormHaupt.Close())
             UiThread.Join(20000)
         End If
         RemoveHandler Application.ThreadException, AddressOf Merke
+        RemoveHandler Application.Idle, AddressOf Leerlauf
         Environment.CurrentDirectory = AltesVerzeichnis
         IO.Directory.Delete(Ordner, True)
         Assert.Empty(Fehler)
