@@ -491,7 +491,7 @@ Module mdlDateiInOut
 #Region "Schreiberoutine Einnahmen-/Ausgabenlisten"
     Public Sub EinkListe_Write(ByVal TextBox As RichTextBox)
         Dim FileName As String = "Source\Einkaufsliste.txt"
-        TextBox.SaveFile(FileName)
+        TextBox.SaveFile(FileName, RichTextBoxStreamType.RichText)
     End Sub
     ''' <summary>
     ''' FileMode.Create truncates each file, so an empty table leaves an empty file, which reads
