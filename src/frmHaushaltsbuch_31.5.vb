@@ -131,6 +131,7 @@ Partial Public Class frmHaushaltsbuch_31
         ' dialog was confirmed or cancelled, since categories, standard currency and totals may
         ' have changed.
         frmOptionen.ShowDialog()
+        CType(BindingContext(ViewTabPunkteKonten), CurrencyManager).Refresh()
         Output_KatEin()
         Output_KatAus()
         Output_Unterkat()

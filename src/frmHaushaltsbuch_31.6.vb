@@ -141,6 +141,8 @@ Partial Public Class frmHaushaltsbuch_31
         Dim frm As New frmOptionen
         frm.tabOptionen.SelectedIndex = 2
         frm.ShowDialog()
+        ' The options rebuild the rows of TabellePunkteKonten; Mono's DataGrid needs the refresh.
+        CType(BindingContext(ViewTabPunkteKonten), CurrencyManager).Refresh()
     End Sub
 
 #End Region
@@ -256,6 +258,8 @@ Partial Public Class frmHaushaltsbuch_31
             ' The currency always comes from the default setting, not from the form.
             R.Item("Waehrung") = StandardEinstellungen.StWaehrung.Name
             TabelleEinnahmen.Rows.Add(R)
+            ' Mono's DataGrid misses the first row added to an empty view until its list is refreshed.
+            CType(BindingContext(ViewTabEinnahmen), CurrencyManager).Refresh()
             Me.txtEinBetrag.Text = ""
 
             'Überprüfung ob der Eintrag fehlerhaft war.
@@ -293,6 +297,7 @@ Partial Public Class frmHaushaltsbuch_31
                 R.Item("Betrag") = Format(CSng(Me.txtAusBetrag.Text), "0.00")
                 R.Item("Waehrung") = StandardEinstellungen.StWaehrung.Name
                 TabelleAusgabenFix.Rows.Add(R)
+                CType(BindingContext(ViewTabAusgabenFix), CurrencyManager).Refresh()
 
                 If SummeEinnahmen = -1 Or SummeAusgabenFix = -1 Or SummeAusgabenVar = -1 Then               'Überprüfung ob der Eintrag fehlerhaft war.
                     Exit Sub
@@ -313,6 +318,7 @@ Partial Public Class frmHaushaltsbuch_31
                 R.Item("Betrag") = Format(CSng(Me.txtAusBetrag.Text), "0.00")
                 R.Item("Waehrung") = StandardEinstellungen.StWaehrung.Name
                 TabelleAusgabenVar.Rows.Add(R)
+                CType(BindingContext(ViewTabAusgabenVar), CurrencyManager).Refresh()
 
                 'Überprüfung ob der Eintrag fehlerhaft war.
                 If SummeEinnahmen = -1 Or SummeAusgabenFix = -1 Or SummeAusgabenVar = -1 Then

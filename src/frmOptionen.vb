@@ -902,11 +902,14 @@ Public Class frmOptionen
     Private Sub Swap_TabPunkteKonten(ByVal TabPkt_1 As DataTable, ByRef TabPkt_2 As DataTable)
         'Struktur der Tabelle erstellen:
         TabPkt_1.Rows.Clear() 'Werte löschen
-        TabPkt_1.Columns.Clear() 'Überschriften löschen
-        TabPkt_1.Columns.Add("Name")
-        TabPkt_1.Columns.Add("Punkte")
-        TabPkt_1.Columns.Add("Datum")
-        TabPkt_1.Columns.Add("Link")
+        ' The main window's sorted view keeps using the columns of TabellePunkteKonten; under Mono
+        ' it breaks when they are removed, so existing columns stay.
+        If TabPkt_1.Columns.Count = 0 Then
+            TabPkt_1.Columns.Add("Name")
+            TabPkt_1.Columns.Add("Punkte")
+            TabPkt_1.Columns.Add("Datum")
+            TabPkt_1.Columns.Add("Link")
+        End If
 
         'Zeilen in Tabelle einlesen:
         If TabPkt_2.Rows.Count > 0 Then

@@ -172,8 +172,9 @@ Public Class ExtrasTests
             p.Tu(Sub()
                      Optionen.chkWerte.Checked = True
                      Optionen.cmdAbbrechen.PerformClick()
-                     Grafik.Close()
                  End Sub)
+            p.Warte(Function() p.Hole(Function() Not Optionen.Visible))
+            p.Tu(Sub() Grafik.Close())
             p.Beende()
             GrafikStandardEinstellungen.WerteAnzeigen = True
             p.Starte()

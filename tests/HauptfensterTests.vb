@@ -49,6 +49,7 @@ Public Class HauptfensterTests
                      Assert.Equal("12" & Sep & "50", h.txtEinBetrag.Text)
                      Programm.Taste(h.txtEinBetrag, ChrW(13))
 
+                     Assert.Equal(1, h.grdEin.VisibleRowCount)
                      Dim R As DataRow = TabelleEinnahmen.Rows(0)
                      Assert.Equal({"Gehalt", "Grundgehalt", Betrag(12.5), "EUR"}, {R("Kategorie"), R("Unterkategorie"), R("Betrag"), R("Waehrung")})
                      Assert.Equal(Betrag(12.5), h.lblTabEinSumme.Text)
@@ -89,7 +90,7 @@ Public Class HauptfensterTests
                      Assert.Equal("Miete", h.cmbAusKat.Text)
                      Assert.Equal(Betrag(500), h.txtAusBetrag.Text)
                      Programm.Taste(h.txtAusBetrag, ChrW(13))
-                     Assert.Equal(1, TabelleAusgabenFix.Rows.Count)
+                     Assert.Equal(1, h.grdAusFix.VisibleRowCount)
                      Assert.Equal(Betrag(500), h.lblTabAusFixSumme.Text)
 
                      h.rdbAusVar.PerformClick()
@@ -98,6 +99,7 @@ Public Class HauptfensterTests
                      h.txtAusBetrag.Text = "20"
                      Programm.Taste(h.txtAusBetrag, ChrW(13))
                      Assert.Equal("Lebensmittel", TabelleAusgabenVar.Rows(0)("Kategorie"))
+                     Assert.Equal(1, h.grdAusVar.VisibleRowCount)
                      Assert.Equal(2, h.tabTabelle.SelectedIndex)
                      Assert.Equal(Betrag(20), h.lblTabAusVarSumme.Text)
                      Assert.Equal(Betrag(520), h.lblGesAus.Text)

@@ -14,6 +14,8 @@ Friend NotInheritable Class Programm
     Private ReadOnly AltesVerzeichnis As String = Environment.CurrentDirectory
     Private UiThread As Thread
     Private Bereit As Boolean
+    ''' <summary>Actions queued by Beginne that have not returned yet (their modal windows are open).</summary>
+    Private Laufend As Integer
 
     ''' <param name="Vorher">Runs in the fresh working directory before the program starts, e.g.
     ''' to write the files that the program reads at its start.</param>
@@ -55,6 +57,7 @@ Friend NotInheritable Class Programm
 
     ''' <summary>Closes the main window (Datei > Beenden) and waits for Main to return.</summary>
     Public Sub Beende()
+        Warte(Function() Laufend = 0)
         Tu(Sub() FormHaupt.mnuBeenden.PerformClick())
         Assert.True(UiThread.Join(20000), "Main did not return")
         ' The process would end here: its finalizers close what the program left open.
@@ -73,7 +76,14 @@ Friend NotInheritable Class Programm
 
     ''' <summary>For actions that open a modal window: queued, not waited for.</summary>
     Public Sub Beginne(ByVal Aktion As Action)
-        FormHaupt.BeginInvoke(Aktion)
+        Interlocked.Increment(Laufend)
+        FormHaupt.BeginInvoke(New Action(Sub()
+                                             Try
+                                                 Aktion()
+                                             Finally
+                                                 Interlocked.Decrement(Laufend)
+                                             End Try
+                                         End Sub))
     End Sub
 
     ''' <summary>Waits until a window that fits is open and returns it.</summary>
@@ -169,7 +179,7 @@ ByVal Name As String) As String
     End Sub
 
     Private Sub Leerlauf(ByVal sender As Object, ByVal e As EventArgs)
-        Bereit = True
+        If Thread.CurrentThread Is UiThread Then Bereit = True
     End Sub
 
     Private Sub Merke(ByVal sender As Object, ByVal e As ThreadExceptionEventArgs)
@@ -187,13 +197,20 @@ ByVal Name As String) As String
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If UiThread.IsAlive Then
-            For Each Offen As Form In Hole(Function() Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot FormHaupt).Reverse().ToList())
-                Tu(Sub() Offen.Close())
-            Next
-            Tu(Sub() FormHaupt.Close())
-            UiThread.Join(20000)
-        End If
+        Try
+            If UiThread.IsAlive AndAlso FormHaupt IsNot Nothing Then
+                ' Modal windows first, and their handlers must return, before the main window closes.
+                For Each Offen As Form In Hole(Function() Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot FormHaupt).Reverse().ToList())
+                    Tu(Sub() Offen.Close())
+                Next
+                Warte(Function() Laufend = 0)
+                Tu(Sub() FormHaupt.Close())
+            End If
+
+        Finally
+            If Not UiThread.Join(20000) Then UiThread.Abort()
+        End Try
+
         RemoveHandler Application.ThreadException, AddressOf Merke
         RemoveHandler Application.Idle, AddressOf Leerlauf
         Environment.CurrentDirectory = AltesVerzeichnis
