@@ -80,7 +80,7 @@ Public Class frmEinkListe
         Dim übergabeLine As Integer
 
         'Ausgabebereich festlegen
-        bereich = New RectangleF(linkerRand, obererRand + 100, breite, höhe - 100)
+        bereich = New RectangleF(linkerRand, obererRand + 100, breite - linkerRand - rechterRand, höhe - obererRand - 100 - unteresRand)
 
         'Bild einlesen
         Bild = picKopf.Image
@@ -105,7 +105,7 @@ Public Class frmEinkListe
         e.Graphics.DrawLine(Pen, linkerRand, obererRand + 70, breite - rechterRand, obererRand + 70)
 
         'Jetzt die Texte drucken
-        e.Graphics.MeasureString(Mid(EinkListe, zähler + 1), Font, New SizeF(breite, höhe - 100), stringFormat, übergabeChar, übergabeLine)
+        e.Graphics.MeasureString(Mid(EinkListe, zähler + 1), Font, bereich.Size, stringFormat, übergabeChar, übergabeLine)
         e.Graphics.DrawString(Mid(EinkListe, zähler + 1), Font, Brush, bereich, stringFormat)
         ' zähler counts the characters already printed, and Mid is 1-based, hence the +1 above.
         ' With 3000 characters and 1200 fitting on page one, zähler becomes 1200 and page two

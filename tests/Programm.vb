@@ -57,7 +57,7 @@ Friend NotInheritable Class Programm
 
     ''' <summary>Closes the main window (Datei > Beenden) and waits for Main to return.</summary>
     Public Sub Beende()
-        Warte(Function() Laufend = 0)
+        Fertig()
         Tu(Sub() FormHaupt.mnuBeenden.PerformClick())
         Assert.True(UiThread.Join(20000), "Main did not return")
         ' The process would end here: its finalizers close what the program left open.
@@ -170,6 +170,11 @@ ByVal Name As String) As String
         Return IO.Path.Combine(Ordner, "Source", Name)
     End Function
 
+    ''' <summary>Waits until the actions queued by Beginne have returned.</summary>
+    Public Sub Fertig()
+        Warte(Function() Laufend = 0)
+    End Sub
+
     Public Sub Warte(ByVal Bedingung As Func(Of Boolean))
         Dim Ende As Date = Now.AddSeconds(20)
         Do Until Bedingung()
@@ -203,8 +208,9 @@ ByVal Name As String) As String
                 For Each Offen As Form In Hole(Function() Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot FormHaupt).Reverse().ToList())
                     Tu(Sub() Offen.Close())
                 Next
-                Warte(Function() Laufend = 0)
+                Fertig()
                 Tu(Sub() FormHaupt.Close())
+
             End If
 
         Finally
