@@ -265,7 +265,9 @@ Partial Class frmGrafik
         Me.ClientSize = New System.Drawing.Size(830, 323)
         Me.Controls.Add(Me.grpUebersicht)
         Me.Controls.Add(Me.picGrafik)
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
+        ' Mono draws no main menu on a tool window, and the views and options are reached only
+        ' through this menu.
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
         Me.Menu = Me.MainMenu1
