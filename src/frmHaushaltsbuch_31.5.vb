@@ -131,6 +131,7 @@ Partial Public Class frmHaushaltsbuch_31
         ' dialog was confirmed or cancelled, since categories, standard currency and totals may
         ' have changed.
         frmOptionen.ShowDialog()
+        ' The options rebuild the rows of TabellePunkteKonten; Mono's DataGrid needs the refresh.
         CType(BindingContext(ViewTabPunkteKonten), CurrencyManager).Refresh()
         Output_KatEin()
         Output_KatAus()

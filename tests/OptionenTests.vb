@@ -49,9 +49,21 @@ Public Class OptionenTests
 
                      o.tabOptionen.SelectedIndex = 1
                      o.txtWaehrName.Text = "USD"
-                     Programm.Tippe(o.txtWaehrFaktor, "0x" & Sep & "8")
+                     Programm.Tippe(o.txtWaehrFaktor, "0x" & Sep & "5")
+                     Assert.Equal("0" & Sep & "5", o.txtWaehrFaktor.Text)
+                     o.cmdWaehrHinzfg.PerformClick()
+                     o.txtWaehrName.Text = "CHF"
+                     o.txtWaehrFaktor.Text = "1"
+                     o.cmdWaehrHinzfg.PerformClick()
+                     o.lstWaehrWaehr.SelectedIndex = 2
+                     o.cmdWaehrEntf.PerformClick()
+                     ' A name that is there already gets the new factor.
+                     o.txtWaehrName.Text = "USD"
+                     o.txtWaehrFaktor.Text = "0" & Sep & "8"
                      o.cmdWaehrHinzfg.PerformClick()
                      Assert.Equal(2, o.lstWaehrWaehr.Items.Count)
+                     o.lstWaehrWaehr.SelectedIndex = 1
+                     Assert.Equal("1 USD = " & Format(0.8!, "0.0000") & " EUR", o.lblWaehrFaktor.Text)
                      o.cmbWaehrStdWaehr.SelectedIndex = 1
                  End Sub)
             p.Beginne(Sub() o.cmdOK.PerformClick())
