@@ -45,6 +45,9 @@ Friend NotInheritable Class Programm
         FormHaupt = Nothing
         Bereit = False
         UiThread = New Thread(Sub()
+                                  ' Once each, also when the program is started again.
+                                  RemoveHandler Application.ThreadException, AddressOf Merke
+                                  RemoveHandler Application.Idle, AddressOf Leerlauf
                                   AddHandler Application.ThreadException, AddressOf Merke
                                   AddHandler Application.Idle, AddressOf Leerlauf
                                   frmHaushaltsbuch_31.Main()
@@ -54,7 +57,6 @@ Friend NotInheritable Class Programm
         Warte(Function() Bereit)
     End Sub
 
-
     ''' <summary>Closes the main window (Datei > Beenden) and waits for Main to return.</summary>
     Public Sub Beende()
         Fertig()
@@ -63,8 +65,8 @@ Friend NotInheritable Class Programm
         ' The process would end here: its finalizers close what the program left open.
         GC.Collect()
         GC.WaitForPendingFinalizers()
-
     End Sub
+
 
     Public Sub Tu(ByVal Aktion As Action)
         FormHaupt.Invoke(Aktion)
@@ -138,7 +140,6 @@ Friend NotInheritable Class Programm
     End Sub
 
     ''' <summary>A mouse click on a row of a grid (UI thread).</summary>
-
     Public Shared Sub Klick(ByVal Grid As DataGrid, ByVal Zeile As Integer, ByVal Maustaste As MouseButtons, Optional ByVal Spalte As Integer = 0)
         Dim Zelle As Rectangle = Grid.GetCellBounds(Zeile, Spalte)
         GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Grid, {New MouseEventArgs(Maustaste, 1, Zelle.X + 2, Zelle.Y + 2, 0)})
@@ -165,8 +166,7 @@ Friend NotInheritable Class Programm
         End Using
     End Sub
 
-    Public Function Datei(
-ByVal Name As String) As String
+    Public Function Datei(ByVal Name As String) As String
         Return IO.Path.Combine(Ordner, "Source", Name)
     End Function
 
@@ -210,9 +210,7 @@ ByVal Name As String) As String
                 Next
                 Fertig()
                 Tu(Sub() FormHaupt.Close())
-
             End If
-
         Finally
             If Not UiThread.Join(20000) Then UiThread.Abort()
         End Try
