@@ -130,9 +130,11 @@ Partial Public Class frmHaushaltsbuch_31
         ' ShowDialog blocks until the options window closes. Everything after it runs whether the
         ' dialog was confirmed or cancelled, since categories, standard currency and totals may
         ' have changed.
+        ' The options rebuild the rows of TabellePunkteKonten, which Mono's DataGrid must not be
+        ' bound to meanwhile (see Hinzufuegen); it is bound only in the full version.
+        grdPunkteKonten.DataSource = Nothing
         frmOptionen.ShowDialog()
-        ' The options rebuild the rows of TabellePunkteKonten; Mono's DataGrid needs the refresh.
-        CType(BindingContext(ViewTabPunkteKonten), CurrencyManager).Refresh()
+        If StandardEinstellungen.Vollversion Then grdPunkteKonten.DataSource = ViewTabPunkteKonten
         Output_KatEin()
         Output_KatAus()
         Output_Unterkat()
@@ -491,7 +493,7 @@ Partial Public Class frmHaushaltsbuch_31
                 ' A right click adds the row to the current selection without clearing it, so
                 ' several rows can be gathered into one subtotal. Only a left click clears.
                 grdEin.Select(Zeile)
-                grdEin.CurrentCell = New DataGridCell(Zeile, 0)
+                grdEin.CurrentCell = New DataGridCell(Zeile, grdEin.HitTest(e.X, e.Y).Column)
                 grdEin_CurrentCellChanged(sender, e)
             End If
         End If
@@ -520,7 +522,7 @@ Partial Public Class frmHaushaltsbuch_31
                 grdAusFix_CurrentCellChanged(sender, e)
             ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
                 grdAusFix.Select(Zeile)
-                grdAusFix.CurrentCell = New DataGridCell(Zeile, 0)
+                grdAusFix.CurrentCell = New DataGridCell(Zeile, grdAusFix.HitTest(e.X, e.Y).Column)
                 grdAusFix_CurrentCellChanged(sender, e)
             End If
         End If
@@ -547,7 +549,7 @@ Partial Public Class frmHaushaltsbuch_31
                 grdAusVar_CurrentCellChanged(sender, e)
             ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
                 grdAusVar.Select(Zeile)
-                grdAusVar.CurrentCell = New DataGridCell(Zeile, 0)
+                grdAusVar.CurrentCell = New DataGridCell(Zeile, grdAusVar.HitTest(e.X, e.Y).Column)
                 grdAusVar_CurrentCellChanged(sender, e)
             End If
         End If
@@ -583,7 +585,7 @@ Partial Public Class frmHaushaltsbuch_31
                     grdPunkteKonten.UnSelect(Zaehler)
                 Next
                 grdPunkteKonten.Select(Zeile)
-                grdPunkteKonten.CurrentCell = New DataGridCell(Zeile, 0)
+                grdPunkteKonten.CurrentCell = New DataGridCell(Zeile, Spalte)
                 grdPunkteKonten_CurrentCellChanged(sender, e)
             End If
         End If

@@ -140,9 +140,11 @@ Partial Public Class frmHaushaltsbuch_31
         ' Opens the options dialog modally on its third tab.
         Dim frm As New frmOptionen
         frm.tabOptionen.SelectedIndex = 2
+        ' The options rebuild the rows of TabellePunkteKonten, which Mono's DataGrid must not be
+        ' bound to meanwhile (see Hinzufuegen).
+        grdPunkteKonten.DataSource = Nothing
         frm.ShowDialog()
-        ' The options rebuild the rows of TabellePunkteKonten; Mono's DataGrid needs the refresh.
-        CType(BindingContext(ViewTabPunkteKonten), CurrencyManager).Refresh()
+        grdPunkteKonten.DataSource = ViewTabPunkteKonten
     End Sub
 
 #End Region
@@ -257,9 +259,11 @@ Partial Public Class frmHaushaltsbuch_31
             R.Item("Betrag") = Format(CSng(Me.txtEinBetrag.Text), "0.00")
             ' The currency always comes from the default setting, not from the form.
             R.Item("Waehrung") = StandardEinstellungen.StWaehrung.Name
+            ' Mono's DataGrid fails on the first row added to an empty view it is bound to, and then
+            ' ignores every change of its current cell, so the row is added while the grid is unbound.
+            grdEin.DataSource = Nothing
             TabelleEinnahmen.Rows.Add(R)
-            ' Mono's DataGrid misses the first row added to an empty view until its list is refreshed.
-            CType(BindingContext(ViewTabEinnahmen), CurrencyManager).Refresh()
+            grdEin.DataSource = ViewTabEinnahmen
             Me.txtEinBetrag.Text = ""
 
             'Überprüfung ob der Eintrag fehlerhaft war.
@@ -296,8 +300,9 @@ Partial Public Class frmHaushaltsbuch_31
                 R.Item("Datum") = Me.dtpDatum.Value.Date
                 R.Item("Betrag") = Format(CSng(Me.txtAusBetrag.Text), "0.00")
                 R.Item("Waehrung") = StandardEinstellungen.StWaehrung.Name
+                grdAusFix.DataSource = Nothing
                 TabelleAusgabenFix.Rows.Add(R)
-                CType(BindingContext(ViewTabAusgabenFix), CurrencyManager).Refresh()
+                grdAusFix.DataSource = ViewTabAusgabenFix
 
                 If SummeEinnahmen = -1 Or SummeAusgabenFix = -1 Or SummeAusgabenVar = -1 Then               'Überprüfung ob der Eintrag fehlerhaft war.
                     Exit Sub
@@ -317,8 +322,9 @@ Partial Public Class frmHaushaltsbuch_31
                 R.Item("Datum") = Me.dtpDatum.Value.Date
                 R.Item("Betrag") = Format(CSng(Me.txtAusBetrag.Text), "0.00")
                 R.Item("Waehrung") = StandardEinstellungen.StWaehrung.Name
+                grdAusVar.DataSource = Nothing
                 TabelleAusgabenVar.Rows.Add(R)
-                CType(BindingContext(ViewTabAusgabenVar), CurrencyManager).Refresh()
+                grdAusVar.DataSource = ViewTabAusgabenVar
 
                 'Überprüfung ob der Eintrag fehlerhaft war.
                 If SummeEinnahmen = -1 Or SummeAusgabenFix = -1 Or SummeAusgabenVar = -1 Then

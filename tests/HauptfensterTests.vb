@@ -111,14 +111,25 @@ Public Class HauptfensterTests
 
     <Fact>
     Public Sub Entfernen_FragtUndNeinLaesstDieTabelle()
-        Using p As New Programm(Sub(q) q.Monatsdatei("E_" & Monat, Zeile("Gehalt", 100), Zeile("Bonus", 50)))
-            p.Tu(Sub() Programm.Klick(p.Haupt.grdEin, 0, MouseButtons.Right))
+        Using p As New Programm()
+            p.Tu(Sub()
+                     Dim h As frmHaushaltsbuch_31 = p.Haupt
+                     For Each Eintrag As String() In {({"Gehalt", "100"}), ({"Bonus", "50"})}
+                         h.cmbEinKat.Text = Eintrag(0)
+                         h.txtEinBetrag.Text = Eintrag(1)
+                         Programm.Taste(h.txtEinBetrag, ChrW(13))
+                     Next
+                     ' Rows entered into the empty table, right-clicked outside the first column.
+                     Programm.Klick(h.grdEin, 0, MouseButtons.Right, 2)
+                     Programm.Klick(h.grdEin, 1, MouseButtons.Right, 3)
+                     Assert.Equal(Betrag(150), h.lblTabEinZwischenSumme.Text)
+                 End Sub)
             p.Beginne(Sub() p.Haupt.cmdTabEinEntf.PerformClick())
             Assert.Equal("Haushaltsbuch 3.1", p.Meldung(DialogResult.No))
             p.Tu(Sub()
                      Assert.Equal(2, TabelleEinnahmen.Rows.Count)
                      Assert.False(p.Haupt.grdEin.IsSelected(0))
-                     Programm.Klick(p.Haupt.grdEin, 0, MouseButtons.Right)
+                     Programm.Klick(p.Haupt.grdEin, 0, MouseButtons.Right, 1)
                  End Sub)
             p.Beginne(Sub() p.Haupt.cmdTabEinEntf.PerformClick())
             p.Meldung(DialogResult.Yes)
@@ -136,7 +147,7 @@ Public Class HauptfensterTests
             p.Tu(Sub()
                      p.Haupt.tabTabelle.SelectedIndex = 2
                      Programm.Klick(p.Haupt.grdAusVar, 0, MouseButtons.Right)
-                     Programm.Klick(p.Haupt.grdAusVar, 2, MouseButtons.Right)
+                     Programm.Klick(p.Haupt.grdAusVar, 2, MouseButtons.Right, 3)
                      Assert.Equal(Betrag(8), p.Haupt.lblTabAusVarZwischenSumme.Text)
                      Programm.Klick(p.Haupt.grdAusVar, 1, MouseButtons.Left)
                      Assert.Equal(Betrag(0), p.Haupt.lblTabAusVarZwischenSumme.Text)

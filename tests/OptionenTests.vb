@@ -155,7 +155,8 @@ Public Class OptionenTests
             p.Warte(Function() p.Hole(Function() Not o.Visible))
             p.Tu(Sub()
                      Dim h As frmHaushaltsbuch_31 = p.Haupt
-                     Programm.Klick(h.grdPunkteKonten, 0, MouseButtons.Right)
+                     Programm.Klick(h.grdPunkteKonten, 0, MouseButtons.Right, 1)
+                     Assert.True(h.grdPunkteKonten.IsSelected(0))
                      Assert.Equal("Bonuskarte", h.lblPunktekontoName.Text)
                      Assert.Equal("0", h.txtPunkte.Text)
                      h.txtPunkte.Text = "150"
