@@ -30,8 +30,9 @@ Public Class frmGrafik
 
         ' Male Monatsübersicht ...
         grpUebersicht.Visible = True
-        ' The picture sits to the right of the group box, which ends at x 328.
-        picGrafik.Left = 336
+        ' The picture sits to the right of the group box, which ends at x 328 in the designer and
+        ' further right once the form is scaled at its start.
+        picGrafik.Left = grpUebersicht.Right + 8
         picGrafik.Top = 12
         picGrafik.Width = 488
 
@@ -96,7 +97,7 @@ Public Class frmGrafik
 
         ' Male Jahresübersicht ...
         grpUebersicht.Visible = True
-        picGrafik.Left = 336
+        picGrafik.Left = grpUebersicht.Right + 8
         picGrafik.Top = 12
         picGrafik.Width = 488
 

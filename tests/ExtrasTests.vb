@@ -110,6 +110,7 @@ Public Class ExtrasTests
             Dim Grafik As frmGrafik = p.Fenster(Of frmGrafik)()
             p.Tu(Sub()
                      Assert.True(Grafik.mnuMonat.Checked)
+                     Assert.True(Grafik.picGrafik.Left > Grafik.grpUebersicht.Right)
                      Assert.Equal(Betrag(1000), Grafik.lblEin.Text)
                      Assert.Equal(Betrag(700), Grafik.lblAusFix.Text)
                      Assert.Equal(Betrag(300), Grafik.lblUebersch.Text)
@@ -119,6 +120,7 @@ Public Class ExtrasTests
 
                      Grafik.mnuJahr.PerformClick()
                      Assert.Equal("Jahresübersicht", Grafik.grpUebersicht.Text)
+                     Assert.True(Grafik.picGrafik.Left > Grafik.grpUebersicht.Right)
                      Assert.Equal(Betrag(1000), Grafik.lblEin.Text)
                      Assert.NotEqual(0, Pixel(Grafik.picGrafik, GrafikStandardEinstellungen.SaeulenFarbe_2))
 
