@@ -400,6 +400,10 @@ Partial Public Class frmHaushaltsbuch_31
                 Exit Sub
             End If
 
+            ' As in Hinzufuegen: removing the last row from a view Mono's DataGrid is bound to makes it
+            ' ignore every later change of its current cell, so the rows are removed while it is unbound.
+            Dim Ansicht As Object = Grid.DataSource
+            Grid.DataSource = Nothing
             For List = 0 To UBound(R)
                 For Index = 0 To Tabelle.Rows.Count - 1
                     ' All five shown fields must match. Each collected copy removes only the first
@@ -413,6 +417,7 @@ Partial Public Class frmHaushaltsbuch_31
                     End If
                 Next
             Next
+            Grid.DataSource = Ansicht
         End If
     End Sub
 

@@ -138,6 +138,21 @@ Public Class HauptfensterTests
                      Assert.Equal(Betrag(100), p.Haupt.lblTabEinSumme.Text)
                      Assert.Equal(Betrag(100), p.Haupt.lblGesUebersch.Text)
                  End Sub)
+            ' A table emptied by Entfernen takes new rows that can be selected and removed.
+            For Each Neu As String In {"30", "7"}
+                p.Tu(Sub()
+                         p.Haupt.txtEinBetrag.Text = Neu
+                         Programm.Taste(p.Haupt.txtEinBetrag, ChrW(13))
+                         For Zeile As Integer = 0 To TabelleEinnahmen.Rows.Count - 1
+                             Programm.Klick(p.Haupt.grdEin, Zeile, MouseButtons.Right, 2)
+                         Next
+                         Assert.True(p.Haupt.grdEin.IsSelected(0))
+                         Assert.Equal(p.Haupt.lblTabEinSumme.Text, p.Haupt.lblTabEinZwischenSumme.Text)
+                     End Sub)
+                p.Beginne(Sub() p.Haupt.cmdTabEinEntf.PerformClick())
+                p.Meldung(DialogResult.Yes)
+                p.Tu(Sub() Assert.Equal(0, TabelleEinnahmen.Rows.Count))
+            Next
         End Using
     End Sub
 
