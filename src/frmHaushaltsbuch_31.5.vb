@@ -8,9 +8,9 @@ Partial Public Class frmHaushaltsbuch_31
     '----------------------------------------------- lädt und zeigt Daten an die noch geladen werden müssen ------------------------
     Private Sub frmHaushaltsbuch_31_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         FormHaupt = Me
-        ' Datum is set to today's date without a time part before any file is read. The date
-        ' handler compares its month and year against the picker.
-        Datum = Today.Date
+        ' Datum is set to the picker's date (today at the start) without a time part before any
+        ' file is read. The date handler compares its month and year against the picker.
+        Datum = dtpDatum.Value.Date
         ' Paths under Source are relative, so they resolve against the current working directory
         ' rather than necessarily the program folder.
         StEinst_ReadIn("Source\StEinst.hb")
@@ -194,10 +194,10 @@ Partial Public Class frmHaushaltsbuch_31
         Dim frmAnmeldung As New frmAnmeldung
         frmAnmeldung.ShowDialog()
         If StandardEinstellungen.Vollversion Then
-            ' Load reads StEinst.hb back in at its start, so the settings are written first.
+            ' Load reads all files back in, so everything is written first, as at closing.
             ' Rerunning Load then rebinds the grids and switches the logo, the shopping list and
             ' the fourth tab page to the full version.
-            StEinst_Write("Source\StEinst.hb")
+            frmHaushaltsbuch_31_Closing(sender, Nothing)
             frmHaushaltsbuch_31_Load(sender, e)
         End If
     End Sub
@@ -296,9 +296,9 @@ Partial Public Class frmHaushaltsbuch_31
 
     '---------------------------------------------------- schreibt den DefaultWert der UnterKategorie in den Einnahmen Betrag ---------------------
     Private Sub cmbEinUntKat_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbEinUntKat.SelectedIndexChanged
-        ' When defaults are on but KategEin is Nothing, neither branch runs and the amount keeps
-        ' what was typed.
-        If StandardEinstellungen.KategDefWerte = True And IsNothing(KategEin) = False Then
+        ' When defaults are on but KategEin is Nothing or the category text names no category,
+        ' neither branch runs and the amount keeps what was typed.
+        If StandardEinstellungen.KategDefWerte = True And IsNothing(KategEin) = False And cmbEinKat.SelectedIndex >= 0 Then
             If cmbEinUntKat.SelectedIndex < 0 Then
                 If KategEin(cmbEinKat.SelectedIndex).DefWert(0) <> Nothing Then : txtEinBetrag.Text = Format(KategEin(cmbEinKat.SelectedIndex).DefWert(0), "0.00") : Else : txtEinBetrag.Text = "" : End If
             Else
@@ -348,7 +348,7 @@ Partial Public Class frmHaushaltsbuch_31
 
     '--------------------------------------- legt den Betrag nach der Auswahl der Unterkategorie fest -------------------------------
     Private Sub cmbAusUntKat_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbAusUntKat.SelectedIndexChanged
-        If StandardEinstellungen.KategDefWerte = True And IsNothing(KategAusFix) = False And rdbAusFix.Checked = True Then
+        If StandardEinstellungen.KategDefWerte = True And IsNothing(KategAusFix) = False And rdbAusFix.Checked = True And cmbAusKat.SelectedIndex >= 0 Then
             If cmbAusUntKat.SelectedIndex < 0 Then
                 If KategAusFix(cmbAusKat.SelectedIndex).DefWert(0) <> Nothing Then : txtAusBetrag.Text = Format(KategAusFix(cmbAusKat.SelectedIndex).DefWert(0), "0.00") : Else : txtAusBetrag.Text = "" : End If
             Else

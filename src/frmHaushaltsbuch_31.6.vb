@@ -144,6 +144,7 @@ Partial Public Class frmHaushaltsbuch_31
         ' bound to meanwhile (see Hinzufuegen).
         grdPunkteKonten.DataSource = Nothing
         frm.ShowDialog()
+        frm.Dispose()
         grdPunkteKonten.DataSource = ViewTabPunkteKonten
     End Sub
 
@@ -266,12 +267,13 @@ Partial Public Class frmHaushaltsbuch_31
             grdEin.DataSource = ViewTabEinnahmen
             Me.txtEinBetrag.Text = ""
 
+            GesamtSumme(TabelleEinnahmen, SummeEinnahmen)
             'Überprüfung ob der Eintrag fehlerhaft war.
             If SummeEinnahmen = -1 Or SummeAusgabenFix = -1 Or SummeAusgabenVar = -1 Then
+                Me.lblTabEinSumme.Text = "Fehler"
                 Exit Sub
             End If
 
-            GesamtSumme(TabelleEinnahmen, SummeEinnahmen)
             Me.lblTabEinSumme.Text = Format(SummeEinnahmen, "0.00")                                         'Aktualisieren der Summen
             Me.lblTabEinZwischenSumme.Text = "0.00"
 
@@ -304,11 +306,12 @@ Partial Public Class frmHaushaltsbuch_31
                 TabelleAusgabenFix.Rows.Add(R)
                 grdAusFix.DataSource = ViewTabAusgabenFix
 
+                GesamtSumme(TabelleAusgabenFix, SummeAusgabenFix)
                 If SummeEinnahmen = -1 Or SummeAusgabenFix = -1 Or SummeAusgabenVar = -1 Then               'Überprüfung ob der Eintrag fehlerhaft war.
+                    Me.lblTabAusFixSumme.Text = "Fehler"
                     Exit Sub
                 End If
 
-                GesamtSumme(TabelleAusgabenFix, SummeAusgabenFix)
                 Me.lblTabAusFixSumme.Text = Format(SummeAusgabenFix, "0.00")                                'Aktualisieren der Summen
                 Me.lblTabAusFixZwischenSumme.Text = "0.00"
 
@@ -326,12 +329,13 @@ Partial Public Class frmHaushaltsbuch_31
                 TabelleAusgabenVar.Rows.Add(R)
                 grdAusVar.DataSource = ViewTabAusgabenVar
 
+                GesamtSumme(TabelleAusgabenVar, SummeAusgabenVar)
                 'Überprüfung ob der Eintrag fehlerhaft war.
                 If SummeEinnahmen = -1 Or SummeAusgabenFix = -1 Or SummeAusgabenVar = -1 Then
+                    Me.lblTabAusVarSumme.Text = "Fehler"
                     Exit Sub
                 End If
 
-                GesamtSumme(TabelleAusgabenVar, SummeAusgabenVar)
                 Me.lblTabAusVarSumme.Text = Format(SummeAusgabenVar, "0.00")                                'Aktualisieren der Summen
                 Me.lblTabAusVarZwischenSumme.Text = "0.00"
             End If

@@ -125,8 +125,9 @@ Public Class frmOptionen
 
         Swap_Waehr(TempWaehrung, Waehrung)
 
-        ' Target first: the global TabellePunkteKonten is cleared and rebuilt from TempTabPunkte.
-        Swap_TabPunkteKonten(TabellePunkteKonten, TempTabPunkte)
+        ' Target first: the global TabellePunkteKonten is cleared and rebuilt from TempTabPunkte,
+        ' which Load fills in the full version only.
+        If StandardEinstellungen.Vollversion Then Swap_TabPunkteKonten(TabellePunkteKonten, TempTabPunkte)
 
         Me.Close() 'Formular wieder schließen
 

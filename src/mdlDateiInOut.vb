@@ -417,7 +417,7 @@ Module mdlDateiInOut
         Dim bw As New IO.BinaryWriter(fs)
         Dim j, i As Integer
 
-        If IsNothing(Kat) Then Exit Sub
+        If IsNothing(Kat) Then bw.Close() : Exit Sub
         For j = 0 To UBound(Kat)
             bw.Write(Kat(j).Name)
             ' Writes every element including the trailing "break" entry; without it Kat_ReadIn

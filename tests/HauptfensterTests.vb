@@ -62,6 +62,10 @@ Public Class HauptfensterTests
                      Assert.Equal("", h.txtEinBetrag.Text)
                      h.cmbEinUntKat.SelectedIndex = 0
                      Assert.Equal(Betrag(12.5), h.txtEinBetrag.Text)
+                     ' A category text that names no category has no defaults: the amount stays.
+                     Programm.Tippe(h.cmbEinKat, "Xyz")
+                     h.cmbEinUntKat.SelectedIndex = 1
+                     Assert.Equal(Betrag(12.5), h.txtEinBetrag.Text)
                  End Sub)
         End Using
     End Sub
@@ -82,7 +86,7 @@ Public Class HauptfensterTests
     <Fact>
     Public Sub Ausgaben_FixMitStandardwertUndVariabel()
         Using p As New Programm(Sub(q)
-                                    Kat_Write({Programm.Kategorie("Miete", 500)}, "Source\KategAusFix.hb")
+                                    Kat_Write({Programm.Kategorie("Miete", 500, "Kaltmiete", "Nebenkosten")}, "Source\KategAusFix.hb")
                                     Kat_Write({Programm.Kategorie("Lebensmittel", 0)}, "Source\KategAusVar.hb")
                                 End Sub)
             p.Tu(Sub()
@@ -92,6 +96,9 @@ Public Class HauptfensterTests
                      Programm.Taste(h.txtAusBetrag, ChrW(13))
                      Assert.Equal(1, h.grdAusFix.VisibleRowCount)
                      Assert.Equal(Betrag(500), h.lblTabAusFixSumme.Text)
+                     Programm.Tippe(h.cmbAusKat, "Xyz")
+                     h.cmbAusUntKat.SelectedIndex = 1
+                     Assert.Equal("", h.txtAusBetrag.Text)
 
                      h.rdbAusVar.PerformClick()
                      Assert.Equal("Lebensmittel", h.cmbAusKat.Text)
@@ -186,6 +193,28 @@ Public Class HauptfensterTests
     End Sub
 
     <Fact>
+    Public Sub UnbekannteStandardwaehrung_NeueEintraegeZeigenFehler()
+        Using p As New Programm(Sub(q)
+                                    StandardEinstellungen = New StEinst
+                                    StandardEinstellungen.StWaehrung.Name = "USD"
+                                    StandardEinstellungen.StWaehrung.Faktor = 1
+                                    StEinst_Write("Source\StEinst.hb")
+                                End Sub)
+            p.Tu(Sub()
+                     Dim h As frmHaushaltsbuch_31 = p.Haupt
+                     h.txtEinBetrag.Text = "10"
+                     Programm.Taste(h.txtEinBetrag, ChrW(13))
+                     Assert.Equal("Fehler", h.lblTabEinSumme.Text)
+                     Assert.Equal("Fehler", h.lblGesUebersch.Text)
+                     h.txtAusBetrag.Text = "5"
+                     Programm.Taste(h.txtAusBetrag, ChrW(13))
+                     Assert.Equal(1, TabelleAusgabenFix.Rows.Count)
+                     Assert.Equal("Fehler", h.lblTabAusFixSumme.Text)
+                 End Sub)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Datumswechsel_SchreibtUndLiestMonatUndJahr()
         Dim AndererMonat As Date = If(Today.Month = 1, Today.AddMonths(1), Today.AddMonths(-1))
         Using p As New Programm(Sub(q) q.Monatsdatei("E_" & Monat, Zeile("Gehalt", 100)))
@@ -220,6 +249,9 @@ Public Class HauptfensterTests
             Assert.True(IO.File.Exists(p.Datei("HBDaten/E_" & Monat)))
             Assert.False(IO.File.Exists(p.Datei("HBDaten/AF_" & Monat)))
             Assert.False(IO.File.Exists(p.Datei("HBDaten/AV_" & Monat)))
+            ' A category list that is not set leaves its file empty and closed.
+            Kat_Write(Nothing, p.Datei("KategAusFix.hb"))
+            IO.File.Open(p.Datei("KategAusFix.hb"), IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None).Close()
 
             KategEin = Nothing
             p.Starte()

@@ -25,7 +25,10 @@ Public Class OptionenTests
 
     <Fact>
     Public Sub Optionen_KategorienWaehrungUndStandardwaehrungGehenMitOkAnsHauptfenster()
-        Using p As New Programm(Sub(q) q.Monatsdatei("E_" & HauptfensterTests.Monat, HauptfensterTests.Zeile("Gehalt", 100)))
+        Using p As New Programm(Sub(q)
+                                    q.Monatsdatei("E_" & HauptfensterTests.Monat, HauptfensterTests.Zeile("Gehalt", 100))
+                                    q.Monatsdatei("PK.hb", {"Bonuskarte", "120", CStr(Today), "http://punkte.example"})
+                                End Sub)
             Dim o As frmOptionen = OeffneOptionen(p)
             p.Tu(Sub()
                      o.txtKateg.Text = "Gehalt"
@@ -78,6 +81,8 @@ Public Class OptionenTests
                      Assert.Equal("USD", h.lblEinWaehr.Text)
                      Assert.Equal("USD", h.lblTabAusFixWaehr1.Text)
                      Assert.Equal(HauptfensterTests.Betrag(125), h.lblTabEinSumme.Text)
+                     ' The limited version's options leave the stored points accounts as they are.
+                     Assert.Equal("Bonuskarte", TabellePunkteKonten.Rows.Cast(Of DataRow).Single()("Name"))
                  End Sub)
         End Using
     End Sub
@@ -193,9 +198,19 @@ Public Class OptionenTests
 
     <Fact>
     Public Sub Vollversion_SchaltetLogoEinkaufslistePunktekontenUndOptionsseiteFrei()
+        Dim AndererMonat As Date = If(Today.Month = 1, Today.AddMonths(1), Today.AddMonths(-1))
         Using p As New Programm()
+            p.Tu(Sub()
+                     p.Haupt.dtpDatum.Value = AndererMonat
+                     p.Haupt.txtEinBetrag.Text = "40"
+                     Programm.Taste(p.Haupt.txtEinBetrag, ChrW(13))
+                 End Sub)
             p.Vollversion()
             p.Tu(Sub()
+                     ' The month and its entries of this session stay.
+                     Assert.Equal(AndererMonat.Month, Datum.Month)
+                     Assert.Equal(1, TabelleEinnahmen.Rows.Count)
+                     Assert.Equal(HauptfensterTests.Betrag(40), p.Haupt.lblTabEinSumme.Text)
                      Assert.Equal(HauptfensterTests.Logo(p.Haupt, 1), CType(p.Haupt.picLogoHaupt.Image, Bitmap).GetPixel(9, 9))
                      Assert.True(p.Haupt.tabPunkteKonten.Enabled)
                  End Sub)

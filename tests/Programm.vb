@@ -139,6 +139,15 @@ Friend NotInheritable Class Programm
         Next
     End Sub
 
+    ''' <summary>
+    ''' Types text into the edit field of a combo box (UI thread): under Mono a key typed there drops
+    ''' the selected item without an event, then the text follows.
+    ''' </summary>
+    Public Shared Sub Tippe(ByVal Ziel As ComboBox, ByVal Text As String)
+        Taste(CType(GetType(ComboBox).GetField("textbox_ctrl", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(Ziel), Control), Text(0))
+        Ziel.Text = Text
+    End Sub
+
     ''' <summary>A mouse click on a row of a grid (UI thread).</summary>
     Public Shared Sub Klick(ByVal Grid As DataGrid, ByVal Zeile As Integer, ByVal Maustaste As MouseButtons, Optional ByVal Spalte As Integer = 0)
         Dim Zelle As Rectangle = Grid.GetCellBounds(Zeile, Spalte)
