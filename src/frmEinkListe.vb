@@ -63,6 +63,11 @@ Public Class frmEinkListe
 
     Private zähler As Integer
 
+    ' A job cancelled before its last page leaves zähler standing, so every job starts at the top.
+    Private Sub prtDocEinkListe_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles prtDocEinkListe.BeginPrint
+        zähler = 0
+    End Sub
+
     Private Sub prtDocEinkListe_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles prtDocEinkListe.PrintPage
         Dim breite As Integer = prtDocEinkListe.DefaultPageSettings.PaperSize.Width
         Dim höhe As Integer = prtDocEinkListe.DefaultPageSettings.PaperSize.Height
@@ -79,9 +84,6 @@ Public Class frmEinkListe
         Dim übergabeChar As Integer
         Dim übergabeLine As Integer
 
-        'Ausgabebereich festlegen
-        bereich = New RectangleF(linkerRand, obererRand + 100, breite - linkerRand - rechterRand, höhe - obererRand - 100 - unteresRand)
-
         'Bild einlesen
         Bild = picKopf.Image
 
@@ -97,6 +99,9 @@ Public Class frmEinkListe
             breite = höhe
             höhe = t
         End If
+
+        'Ausgabebereich festlegen
+        bereich = New RectangleF(linkerRand, obererRand + 100, breite - linkerRand - rechterRand, höhe - obererRand - 100 - unteresRand)
 
         'Logo oben drucken
         e.Graphics.DrawImage(Bild, linkerRand, obererRand, 400, 60)
@@ -121,5 +126,9 @@ Public Class frmEinkListe
             ' value after the job ends.
             zähler = 0
         End If
+        Font.Dispose()
+        Brush.Dispose()
+        Pen.Dispose()
+        stringFormat.Dispose()
     End Sub
 End Class

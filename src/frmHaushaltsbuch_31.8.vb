@@ -5,15 +5,23 @@ Partial Public Class frmHaushaltsbuch_31
 
 #End Region
 
+    ' IntTmpX, IntTmpY and IntSeitenzaehler keep their values between PrintPage calls and carry
+    ' the place in the job from one page to the next. IntTmpY is the table (0 to 2). IntTmpX is
+    ' the line within it: 0 is the heading, 1 to Rows.Count are rows, and Rows.Count + 1 is the
+    ' subtotal.
+    Private IntTmpX As Integer
+    Private IntTmpY As Integer
+    Private IntSeitenzaehler As Integer
+
+    ' A job cancelled before its last page leaves them standing, so every job starts at the summary.
+    Private Sub prtDocHaupt_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles prtDocHaupt.BeginPrint
+        IntSeitenzaehler = 0
+        IntTmpX = 0
+        IntTmpY = 0
+    End Sub
+
     Private Sub prtDocHaupt_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles prtDocHaupt.PrintPage
         'Druckt die Zusammenfassung
-        Static IntTmpX As Integer
-        ' Static: IntTmpX, IntTmpY and IntSeitenzaehler keep their values between PrintPage calls
-        ' and carry the place in the job from one page to the next. IntTmpY is the table (0 to 2).
-        ' IntTmpX is the line within it: 0 is the heading, 1 to Rows.Count are rows, and
-        ' Rows.Count + 1 is the subtotal.
-        Static IntTmpY As Integer
-        Static IntSeitenzaehler As Integer
         'Druckfonts und Farben
         Dim DFontStandard As New Font("Arial", 10, FontStyle.Regular)
         Dim DFontTabKopf As New Font("Arial", 12, FontStyle.Regular)
@@ -47,6 +55,15 @@ Partial Public Class frmHaushaltsbuch_31
         IntTmpRRechts = prtDocHaupt.DefaultPageSettings.Margins.Right
         IntTmpROben = prtDocHaupt.DefaultPageSettings.Margins.Top
         IntTmpRUnten = prtDocHaupt.DefaultPageSettings.Margins.Bottom
+        'Wenn Druck auf Querformat geändert wurde, dann Breite und Höhe tauschen
+        If prtDocHaupt.DefaultPageSettings.Landscape = True Then
+            'Tauschen, da sonst Probleme bei der Centerberechnung
+            IntTmpHilf = IntPBreite
+            ' The rectangles below, the centred title, the page number, the logo and the right end
+            ' of the zero lines all use the swapped size.
+            IntPBreite = IntPHoehe
+            IntPHoehe = IntTmpHilf
+        End If
         ' The header band takes 5% of the paper height and the summary 26% below it. The chart and
         ' the table area each start 4% of the height lower and end 80 above the bottom margin,
         ' which leaves room for the page number and logo. The table area replaces summary and
@@ -55,16 +72,6 @@ Partial Public Class frmHaushaltsbuch_31
         RctBalken = New Rectangle(IntTmpRLinks, RctAngaben.Bottom, IntPBreite - IntTmpRLinks - IntTmpRRechts, CInt(IntPHoehe * 0.26))
         RctGesamt = New Rectangle(IntTmpRLinks, CInt(RctBalken.Bottom + IntPHoehe * 0.04), IntPBreite - IntTmpRLinks - IntTmpRRechts, CInt(IntPHoehe - RctBalken.Bottom - IntTmpRUnten - IntPHoehe * 0.04 - 80))
         RctTabelle = New Rectangle(IntTmpRLinks, CInt(RctAngaben.Bottom + IntPHoehe * 0.04), IntPBreite - IntTmpRLinks - IntTmpRRechts, CInt(IntPHoehe - RctAngaben.Bottom - IntPHoehe * 0.04 - IntTmpRUnten - 80))
-        'Wenn Druck auf Querformat geändert wurde, dann Breite und Höhe tauschen
-        If prtDocHaupt.DefaultPageSettings.Landscape = True Then
-            'Tauschen, da sonst Probleme bei der Centerberechnung
-            IntTmpHilf = IntPBreite
-            ' The rectangles above are already built from the unswapped paper size. Only the later
-            ' uses of IntPBreite and IntPHoehe see the swap: the centred title, the page number,
-            ' the logo and the right end of the zero lines.
-            IntPBreite = IntPHoehe
-            IntPHoehe = IntTmpHilf
-        End If
         'Fill text variable
         Dim StrSeiteOberText As String = "Zusammenfassung für " & MonthName(Datum.Month, False) & " " & CStr(Datum.Year)
         'Print text template + borders
@@ -273,6 +280,15 @@ Partial Public Class frmHaushaltsbuch_31
                 e.HasMorePages = False
             End If
         End If
+        DFontStandard.Dispose()
+        DFontTabKopf.Dispose()
+        DFontTabKopf2.Dispose()
+        DFontAKopf.Dispose()
+        DFontGrKopf.Dispose()
+        DBrushSchwarz.Dispose()
+        DBrushGrau.Dispose()
+        DPenSchwarz.Dispose()
+        DStringFormat.Dispose()
     End Sub
 
 End Class

@@ -18,23 +18,37 @@ Public Class DruckTests
         Return Vorschau.GetPreviewPageInfo().Select(Function(s) CType(s.Image, Bitmap)).ToArray()
     End Function
 
+    ''' <summary>A print controller whose job is cancelled at its second page.</summary>
+    Private Class Abbruch
+        Inherits PreviewPrintController
+        Private Seiten As Integer
+        Public Overrides Function OnStartPage(ByVal document As PrintDocument, ByVal e As PrintPageEventArgs) As Graphics
+            Seiten += 1
+            e.Cancel = Seiten > 1
+            Return MyBase.OnStartPage(document, e)
+        End Function
+    End Class
+
+    ''' <summary>The rows of a page, top down: whether each holds ink.</summary>
+    Private Shared Function Tinte(ByVal Seite As Bitmap) As Boolean()
+        Return Enumerable.Range(0, Seite.Height).Select(Function(y) Enumerable.Range(0, Seite.Width).Any(Function(x) Seite.GetPixel(x, y).GetBrightness() < 0.8)).ToArray()
+    End Function
+
     ''' <summary>How many separate horizontal bands of ink (text lines, rules, bars) a page holds.</summary>
     Private Shared Function Baender(ByVal Seite As Bitmap) As Integer
-        Dim Anzahl As Integer
-        Dim Vorher As Boolean
-        For y As Integer = 0 To Seite.Height - 1
-            Dim Tinte As Boolean = False
-            For x As Integer = 0 To Seite.Width - 1
-                If Seite.GetPixel(x, y).GetBrightness() < 0.8 Then
-                    Tinte = True
-                    Exit For
-                End If
-            Next
-            If Tinte And Not Vorher Then Anzahl += 1
-            Vorher = Tinte
-        Next
-        Return Anzahl
+        Dim Zeilen As Boolean() = Tinte(Seite)
+        Return Enumerable.Range(0, Zeilen.Length).Count(Function(y) Zeilen(y) And (y = 0 OrElse Not Zeilen(y - 1)))
     End Function
+
+    ''' <summary>
+    ''' Landscape: the preview draws each page on portrait paper, and all ink must lie within the
+    ''' landscape page's height, the paper's width.
+    ''' </summary>
+    Private Shared Sub InnerhalbQuerformat(ByVal Seiten As Bitmap())
+        For Each Seite As Bitmap In Seiten
+            Assert.DoesNotContain(True, Tinte(Seite).Skip(Seite.Width))
+        Next
+    End Sub
 
     <Fact>
     Public Sub Drucken_ZusammenfassungUndAlleZeilenUeberMehrereSeiten()
@@ -53,8 +67,17 @@ Public Class DruckTests
             ' the three headings with their rules, the 42 rows and the three sums.
             Assert.Equal(3 * 3 + 42, Seiten.Skip(1).Sum(Function(s) Baender(s) - 2))
 
-            ' The page counters start again for the next job.
+            ' The page counters start again for the next job, also after a job cancelled at its second page.
             Assert.Equal(Seiten.Length, Drucke(p, p.Haupt.prtDocHaupt, Sub() p.Haupt.mnuDrucken.PerformClick()).Length)
+            p.Haupt.prtDocHaupt.PrintController = New Abbruch()
+            p.Tu(Sub() p.Haupt.prtDocHaupt.Print())
+            Assert.Equal(Seiten.Length, Drucke(p, p.Haupt.prtDocHaupt, Sub() p.Haupt.mnuDrucken.PerformClick()).Length)
+
+            ' Landscape: summary and all rows on the landscape pages.
+            p.Haupt.prtDocHaupt.DefaultPageSettings.Landscape = True
+            Seiten = Drucke(p, p.Haupt.prtDocHaupt, Sub() p.Haupt.mnuDrucken.PerformClick())
+            InnerhalbQuerformat(Seiten)
+            Assert.Equal(3 * 3 + 42, Seiten.Skip(1).Sum(Function(s) Baender(s) - 2))
         End Using
     End Sub
 
@@ -80,9 +103,18 @@ Public Class DruckTests
             p.Tu(Sub() p.Haupt.mnuEinkListe.PerformClick())
             Dim Fenster As frmEinkListe = p.Fenster(Of frmEinkListe)()
             p.Tu(Sub() Fenster.txtEinkListe.Text = Liste)
-            Dim Seiten As Bitmap() = Drucke(p, Fenster.prtDocEinkListe, Sub() GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Fenster.tlbEinkListe, {New ToolBarButtonClickEventArgs(Fenster.tlbDruck)}))
+            Dim Drucken As Action = Sub() GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Fenster.tlbEinkListe, {New ToolBarButtonClickEventArgs(Fenster.tlbDruck)})
+            Dim Seiten As Bitmap() = Drucke(p, Fenster.prtDocEinkListe, Drucken)
             Assert.True(Seiten.Length >= 2, Seiten.Length & " pages")
             ' Each page: the rule under the header image, then its lines of the list.
+            Assert.Equal(150, Seiten.Sum(Function(s) Baender(s) - 1))
+
+            ' After a job cancelled at its second page, and in landscape.
+            Fenster.prtDocEinkListe.PrintController = New Abbruch()
+            p.Tu(Sub() Fenster.prtDocEinkListe.Print())
+            Fenster.prtDocEinkListe.DefaultPageSettings.Landscape = True
+            Seiten = Drucke(p, Fenster.prtDocEinkListe, Drucken)
+            InnerhalbQuerformat(Seiten)
             Assert.Equal(150, Seiten.Sum(Function(s) Baender(s) - 1))
         End Using
     End Sub
