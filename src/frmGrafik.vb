@@ -167,6 +167,7 @@ Public Class frmGrafik
     Private Sub mnuOptionen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOptionen.Click
         Dim fOptionen As New frmGrafikOptionen
         fOptionen.ShowDialog()
+        fOptionen.Dispose()
         ' Redraws after the modal dialog closes so changed colours or value display take effect at
         ' once.
         If mnuMonat.Checked Then
@@ -179,10 +180,6 @@ Public Class frmGrafik
 
     ' Zeichne Grafik über die Einnahmen und Ausgaben des Monats ...
     Private Sub Zeichne_Monat()
-        Dim PenSchwarz As New Pen(Color.Black)
-        Dim BrushBalken As New SolidBrush(GrafikStandardEinstellungen.SaeulenFarbe_1)
-        Dim FontSchrift As New Font("Microsoft Sans Serif", 3)
-        Dim BrushSchrift As New SolidBrush(Color.Black)
         Dim grafikGemalt As Graphics
 
         Dim maxWert As Single
@@ -200,6 +197,11 @@ Public Class frmGrafik
         ' Beende sonst wird bei Division durch 0 gestolpert ...
         If SummeEinnahmen = 0 And SummeAusgabenFix = 0 And SummeAusgabenVar = 0 Then Exit Sub
 
+        ' Pens, brushes and the font are made after the early exits, which would leave them undisposed.
+        Dim PenSchwarz As New Pen(Color.Black)
+        Dim BrushBalken As New SolidBrush(GrafikStandardEinstellungen.SaeulenFarbe_1)
+        Dim FontSchrift As New Font("Microsoft Sans Serif", 3)
+        Dim BrushSchrift As New SolidBrush(Color.Black)
         ' Erstelle Grafik ...
         grafikGemalt = picGrafik.CreateGraphics
         ' Setze Grenzen der Grafik ...
@@ -306,12 +308,7 @@ Public Class frmGrafik
     ''' 142, in a 268 x 100 unit space, with the largest category first.
     ''' </summary>
     Private Sub Zeichne_Ausgaben()
-        Dim PenSchwarz As New Pen(Color.Black)
-        Dim BrushBalken As New SolidBrush(GrafikStandardEinstellungen.SaeulenFarbe_1)
         Dim Farbe(9) As Color
-        Dim FontSchrift As New Font("Microsoft Sans Serif", 3)
-        Dim FontUeberschrift As New Font("Microsoft Sans Serif", 3, FontStyle.Bold)
-        Dim BrushSchrift As New SolidBrush(Color.Black)
         Dim grafikGemalt As Graphics
         Dim j As Integer
 
@@ -335,6 +332,12 @@ Public Class frmGrafik
         ' Brich auch ab, wenn SummeAusgaben = 0
         If SummeAusgabenFix = 0 And SummeAusgabenVar = 0 Then Exit Sub
 
+        ' As in Zeichne_Monat, made after the early exits.
+        Dim PenSchwarz As New Pen(Color.Black)
+        Dim BrushBalken As New SolidBrush(GrafikStandardEinstellungen.SaeulenFarbe_1)
+        Dim FontSchrift As New Font("Microsoft Sans Serif", 3)
+        Dim FontUeberschrift As New Font("Microsoft Sans Serif", 3, FontStyle.Bold)
+        Dim BrushSchrift As New SolidBrush(Color.Black)
         ' Erstelle Grafik ...
         grafikGemalt = picGrafik.CreateGraphics
         ' Setze Grenzen der Grafik ...
@@ -369,6 +372,8 @@ Public Class frmGrafik
         AnfangWinkel = 0
         ' Erstelle die Grafik ..
         For j = 0 To UBound(SummeAusg_Name) ' Schleife über gesamtes Namensfeld
+            ' Without fixed expenses there is no pie: each share would be 0 / 0.
+            If SummeAusgabenFix = 0 Then Exit For
             ' There are ten colours, so the eleventh category reuses red.
             If n > 9 Then n = 0 ' falls n > 9 (Array Farben) zurücksetzen auf 0
             ' A slice takes its share of SummeAusgabenFix times 360 degrees, for example 300 of
@@ -409,6 +414,7 @@ Public Class frmGrafik
         AnfangWinkel = 0
         ' Erstelle die Grafik ..
         For j = 0 To UBound(SummeAusg_Name) ' Schleife über gesamtes Namensfeld
+            If SummeAusgabenVar = 0 Then Exit For
             If n > 9 Then n = 0
             ' Endwinkel
             EndWinkel = AnfangWinkel + SummeAusg_Betrag(j) / SummeAusgabenVar * 360
@@ -431,6 +437,14 @@ Public Class frmGrafik
             AnfangWinkel = EndWinkel
             n = n + 1
         Next j
+
+        grafikGemalt.Dispose()
+        ' Cleare Stifte ...
+        PenSchwarz.Dispose()
+        FontSchrift.Dispose()
+        FontUeberschrift.Dispose()
+        BrushSchrift.Dispose()
+        BrushBalken.Dispose()
     End Sub
 
     ''' <summary>
@@ -438,12 +452,6 @@ Public Class frmGrafik
     ''' stacked on top.
     ''' </summary>
     Private Sub Zeichne_Jahr()
-        Dim PenSchwarz As New Pen(Color.Black)
-        Dim BrushBalken1 As New SolidBrush(GrafikStandardEinstellungen.SaeulenFarbe_1)
-        Dim BrushBalken2 As New SolidBrush(GrafikStandardEinstellungen.SaeulenFarbe_2)
-        Dim BrushBalken3 As New SolidBrush(GrafikStandardEinstellungen.SaeulenFarbe_3)
-        Dim FontSchrift As New Font("Microsoft Sans Serif", 3)
-        Dim BrushSchrift As New SolidBrush(Color.Black)
         Dim grafikGemalt As Graphics
         Dim i, j As Integer
         Dim WaehrungsFaktor As Single
@@ -478,6 +486,13 @@ Public Class frmGrafik
         ' Beende Funktion, falls Wert < oder = 0  ...
         If negativeSumme <= 0 Then Exit Sub
 
+        ' As in Zeichne_Monat, made after the early exit.
+        Dim PenSchwarz As New Pen(Color.Black)
+        Dim BrushBalken1 As New SolidBrush(GrafikStandardEinstellungen.SaeulenFarbe_1)
+        Dim BrushBalken2 As New SolidBrush(GrafikStandardEinstellungen.SaeulenFarbe_2)
+        Dim BrushBalken3 As New SolidBrush(GrafikStandardEinstellungen.SaeulenFarbe_3)
+        Dim FontSchrift As New Font("Microsoft Sans Serif", 3)
+        Dim BrushSchrift As New SolidBrush(Color.Black)
         ' Erstelle Grafik ...
         grafikGemalt = picGrafik.CreateGraphics
         ' Setze Grenzen der Grafik ...
@@ -550,6 +565,15 @@ Public Class frmGrafik
             grafikGemalt.FillRectangle(BrushBalken3, wert_x + 4, 90 - ((JahresUebersicht(i).SummeAusFix + JahresUebersicht(i).SummeAusVar) * WaehrungsFaktor / negativeSumme * 70), 4, (JahresUebersicht(i).SummeAusVar * WaehrungsFaktor / negativeSumme * 70))
             grafikGemalt.DrawRectangle(PenSchwarz, wert_x + 4, 90 - ((JahresUebersicht(i).SummeAusFix + JahresUebersicht(i).SummeAusVar) * WaehrungsFaktor / negativeSumme * 70), 4, (JahresUebersicht(i).SummeAusVar * WaehrungsFaktor / negativeSumme * 70))
         Next i
+
+        grafikGemalt.Dispose()
+        ' Cleare Stifte ...
+        PenSchwarz.Dispose()
+        FontSchrift.Dispose()
+        BrushSchrift.Dispose()
+        BrushBalken1.Dispose()
+        BrushBalken2.Dispose()
+        BrushBalken3.Dispose()
     End Sub
 
     ' Summiert gleiche Ausgabeneinträge zusammen und legt Namen und Beträge in SummeAusg_Name/_Betrag fest ...

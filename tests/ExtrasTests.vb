@@ -22,14 +22,14 @@ Public Class ExtrasTests
         Next
     End Sub
 
-    ''' <summary>How many pixels of a colour the control shows on the screen.</summary>
-    Private Shared Function Pixel(ByVal Ziel As Control, ByVal Farbe As Color) As Integer
+    ''' <summary>How many pixels of a colour the control shows on the screen, from column AbX on.</summary>
+    Private Shared Function Pixel(ByVal Ziel As Control, ByVal Farbe As Color, Optional ByVal AbX As Integer = 0) As Integer
         Using Bild As New Bitmap(Ziel.Width, Ziel.Height)
             Using g As Graphics = Graphics.FromImage(Bild)
                 g.CopyFromScreen(Ziel.PointToScreen(Point.Empty), Point.Empty, Ziel.Size)
             End Using
             Dim Anzahl As Integer
-            For x As Integer = 0 To Bild.Width - 1
+            For x As Integer = AbX To Bild.Width - 1
                 For y As Integer = 0 To Bild.Height - 1
                     If Bild.GetPixel(x, y).ToArgb() = Farbe.ToArgb() Then Anzahl += 1
                 Next
@@ -128,6 +128,8 @@ Public Class ExtrasTests
                      Grafik.mnuAusgaben.PerformClick()
                      Assert.False(Grafik.grpUebersicht.Visible)
                      Assert.NotEqual(0, Pixel(Grafik.picGrafik, Color.Blue))
+                     ' Without variable expenses the right half shows no pie and no legend.
+                     Assert.Equal(0, Pixel(Grafik.picGrafik, Color.Red, Grafik.picGrafik.Width \ 2))
                      Grafik.Close()
                  End Sub)
         End Using
