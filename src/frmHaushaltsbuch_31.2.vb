@@ -1,4 +1,0 @@
-Partial Public Class frmHaushaltsbuch_31
-    Inherits System.Windows.Forms.Form
-
-End Class
