@@ -1,10 +1,6 @@
 Partial Public Class frmHaushaltsbuch_31
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
-
-#End Region
-
     ' IntTmpX, IntTmpY and IntSeitenzaehler keep their values between PrintPage calls and carry
     ' the place in the job from one page to the next. IntTmpY is the table (0 to 2). IntTmpX is
     ' the line within it: 0 is the heading, 1 to Rows.Count are rows, and Rows.Count + 1 is the

@@ -3,10 +3,6 @@ Option Explicit On
 Partial Public Class frmHaushaltsbuch_31
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
-
-#End Region
-
 #Region "Neues Standard-Währung einsetzen"
     ' ---------------------------------------------------------------------------
     'Überschrift: Neues Standard-Währung einsetzen

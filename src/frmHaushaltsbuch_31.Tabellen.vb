@@ -6,10 +6,6 @@ Imports System.Windows.Forms.SystemInformation
 Partial Public Class frmHaushaltsbuch_31
     Inherits System.Windows.Forms.Form
 
-#Region "Komponentenbereich"
-
-#End Region
-
 #Region "Grafische Benutzeroberfläche"
 
 #Region "Tabellen"
