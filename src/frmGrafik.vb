@@ -455,7 +455,7 @@ Public Class frmGrafik
         Dim grafikGemalt As Graphics
         Dim i, j As Integer
         Dim WaehrungsFaktor As Single
-        Dim negativeSumme As Single ' höchste Summe eines Monats
+        Dim hoechsteSumme As Single ' höchste Summe eines Monats
         Dim wert_x As Single
 
         ' Stelle Hintergrundfarbe der Grafik ein und cleare Grafik ...
@@ -464,8 +464,8 @@ Public Class frmGrafik
 
         ' Suche die höchste Summe
         ' Ermittle Summen, wobei alles auf den eingestellten Währungsfaktor hin berechnet wird ...
-        negativeSumme = 0
-        ' negativeSumme becomes the largest single-month income or total expense after currency
+        hoechsteSumme = 0
+        ' hoechsteSumme becomes the largest single-month income or total expense after currency
         ' conversion, and that month reaches 70 units. The scan stops at the first month with an
         ' unknown currency. If nothing is above 0, nothing is drawn, which also keeps the
         ' divisions below from dividing by 0.
@@ -479,12 +479,12 @@ Public Class frmGrafik
             ' Kein Faktor ermittelt ...
             If WaehrungsFaktor = 0 Then Exit For
             ' Summe ...
-            negativeSumme = Math.Max(negativeSumme, JahresUebersicht(i).SummeEin * WaehrungsFaktor)
-            negativeSumme = Math.Max(negativeSumme, ((JahresUebersicht(i).SummeAusFix + JahresUebersicht(i).SummeAusVar) * WaehrungsFaktor))
+            hoechsteSumme = Math.Max(hoechsteSumme, JahresUebersicht(i).SummeEin * WaehrungsFaktor)
+            hoechsteSumme = Math.Max(hoechsteSumme, ((JahresUebersicht(i).SummeAusFix + JahresUebersicht(i).SummeAusVar) * WaehrungsFaktor))
         Next i
 
         ' Beende Funktion, falls Wert < oder = 0  ...
-        If negativeSumme <= 0 Then Exit Sub
+        If hoechsteSumme <= 0 Then Exit Sub
 
         ' As in Zeichne_Monat, made after the early exit.
         Dim PenSchwarz As New Pen(Color.Black)
@@ -555,15 +555,15 @@ Public Class frmGrafik
             If JahresUebersicht(i).SummeEin = -1 Or JahresUebersicht(i).SummeAusFix = -1 Or JahresUebersicht(i).SummeAusVar = -1 Then Exit For
 
             ' Only months before the first one with -1 or an unknown currency get bars. Example:
-            ' negativeSumme 2000 and income 1000 give a bar 35 units tall with its top at 55.
-            grafikGemalt.FillRectangle(BrushBalken1, wert_x, 90 - (JahresUebersicht(i).SummeEin * WaehrungsFaktor / negativeSumme * 70), 4, (JahresUebersicht(i).SummeEin * WaehrungsFaktor / negativeSumme * 70))
-            grafikGemalt.DrawRectangle(PenSchwarz, wert_x, 90 - (JahresUebersicht(i).SummeEin * WaehrungsFaktor / negativeSumme * 70), 4, (JahresUebersicht(i).SummeEin * WaehrungsFaktor / negativeSumme * 70))
-            grafikGemalt.FillRectangle(BrushBalken2, wert_x + 4, 90 - (JahresUebersicht(i).SummeAusFix * WaehrungsFaktor / negativeSumme * 70), 4, (JahresUebersicht(i).SummeAusFix * WaehrungsFaktor / negativeSumme * 70))
-            grafikGemalt.DrawRectangle(PenSchwarz, wert_x + 4, 90 - (JahresUebersicht(i).SummeAusFix * WaehrungsFaktor / negativeSumme * 70), 4, (JahresUebersicht(i).SummeAusFix * WaehrungsFaktor / negativeSumme * 70))
+            ' hoechsteSumme 2000 and income 1000 give a bar 35 units tall with its top at 55.
+            grafikGemalt.FillRectangle(BrushBalken1, wert_x, 90 - (JahresUebersicht(i).SummeEin * WaehrungsFaktor / hoechsteSumme * 70), 4, (JahresUebersicht(i).SummeEin * WaehrungsFaktor / hoechsteSumme * 70))
+            grafikGemalt.DrawRectangle(PenSchwarz, wert_x, 90 - (JahresUebersicht(i).SummeEin * WaehrungsFaktor / hoechsteSumme * 70), 4, (JahresUebersicht(i).SummeEin * WaehrungsFaktor / hoechsteSumme * 70))
+            grafikGemalt.FillRectangle(BrushBalken2, wert_x + 4, 90 - (JahresUebersicht(i).SummeAusFix * WaehrungsFaktor / hoechsteSumme * 70), 4, (JahresUebersicht(i).SummeAusFix * WaehrungsFaktor / hoechsteSumme * 70))
+            grafikGemalt.DrawRectangle(PenSchwarz, wert_x + 4, 90 - (JahresUebersicht(i).SummeAusFix * WaehrungsFaktor / hoechsteSumme * 70), 4, (JahresUebersicht(i).SummeAusFix * WaehrungsFaktor / hoechsteSumme * 70))
             ' The variable bar is stacked on the fixed bar: its top is 90 - (fixed + variable) *
             ' scale and its height is the variable part only.
-            grafikGemalt.FillRectangle(BrushBalken3, wert_x + 4, 90 - ((JahresUebersicht(i).SummeAusFix + JahresUebersicht(i).SummeAusVar) * WaehrungsFaktor / negativeSumme * 70), 4, (JahresUebersicht(i).SummeAusVar * WaehrungsFaktor / negativeSumme * 70))
-            grafikGemalt.DrawRectangle(PenSchwarz, wert_x + 4, 90 - ((JahresUebersicht(i).SummeAusFix + JahresUebersicht(i).SummeAusVar) * WaehrungsFaktor / negativeSumme * 70), 4, (JahresUebersicht(i).SummeAusVar * WaehrungsFaktor / negativeSumme * 70))
+            grafikGemalt.FillRectangle(BrushBalken3, wert_x + 4, 90 - ((JahresUebersicht(i).SummeAusFix + JahresUebersicht(i).SummeAusVar) * WaehrungsFaktor / hoechsteSumme * 70), 4, (JahresUebersicht(i).SummeAusVar * WaehrungsFaktor / hoechsteSumme * 70))
+            grafikGemalt.DrawRectangle(PenSchwarz, wert_x + 4, 90 - ((JahresUebersicht(i).SummeAusFix + JahresUebersicht(i).SummeAusVar) * WaehrungsFaktor / hoechsteSumme * 70), 4, (JahresUebersicht(i).SummeAusVar * WaehrungsFaktor / hoechsteSumme * 70))
         Next i
 
         grafikGemalt.Dispose()

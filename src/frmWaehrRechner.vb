@@ -57,8 +57,8 @@ Public Class frmWaehrRechner
         Dim Eingabe As Single
         Dim Ausgabe As Single
         Dim u As Integer
-        Dim EinBahnschift As Waehr
-        Dim AusBahnschift As Waehr
+        Dim EinWaehrung As Waehr
+        Dim AusWaehrung As Waehr
 
         'Wenn txtEingabe leer
         If txtEingabe.Text = "" Then
@@ -72,27 +72,27 @@ Public Class frmWaehrRechner
             'Einfügen der Einstellungen für Waehrung EIN
             If cmbWaehrEin.Text = Waehrung(u).Name Then
                 ' The loop has no Exit For, so if names repeat, the last matching entry wins.
-                EinBahnschift.Name = cmbWaehrEin.Text
-                EinBahnschift.Faktor = Waehrung(u).Faktor
-                EinBahnschift.Datum = Waehrung(u).Datum
+                EinWaehrung.Name = cmbWaehrEin.Text
+                EinWaehrung.Faktor = Waehrung(u).Faktor
+                EinWaehrung.Datum = Waehrung(u).Datum
             End If
             'Einfügen der Einstellungen für Waehrung AUS
             If cmbWaehrAus.Text = Waehrung(u).Name Then
-                AusBahnschift.Name = cmbWaehrAus.Text
-                AusBahnschift.Faktor = Waehrung(u).Faktor
-                AusBahnschift.Datum = Waehrung(u).Datum
+                AusWaehrung.Name = cmbWaehrAus.Text
+                AusWaehrung.Faktor = Waehrung(u).Faktor
+                AusWaehrung.Datum = Waehrung(u).Datum
             End If
         Next u
 
         'Umrechnen
-        Ausgabe = Eingabe * EinBahnschift.Faktor / AusBahnschift.Faktor
+        Ausgabe = Eingabe * EinWaehrung.Faktor / AusWaehrung.Faktor
         'Aufs lblAusgabe ausgeben
         lblAusgabe.Text = Format(Ausgabe, "0.00")
         'Hinweistext festlegen
-        If EinBahnschift.Datum <= AusBahnschift.Datum Then
-            lblInfo.Text = "Umrechnungskurs vom " & CDate(EinBahnschift.Datum)
+        If EinWaehrung.Datum <= AusWaehrung.Datum Then
+            lblInfo.Text = "Umrechnungskurs vom " & CDate(EinWaehrung.Datum)
         Else
-            lblInfo.Text = "Umrechnungskurs vom " & CDate(AusBahnschift.Datum)
+            lblInfo.Text = "Umrechnungskurs vom " & CDate(AusWaehrung.Datum)
         End If
     End Sub
 End Class
