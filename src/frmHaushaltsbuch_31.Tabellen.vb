@@ -18,7 +18,7 @@ Partial Public Class frmHaushaltsbuch_31
         Dim X As Integer = Cursor.Position.X
 
         'Setzen eines Hand-Cursors bei Mousen über die Zellen
-        If X >= Me.Location.X + Me.tabTabelle.Location.X + Me.tabPunkteKonten.Location.X + Me.grdPunkteKonten.Location.X + Me.Col_1_Pkt.Width * 1 + Me.Col_2_Pkt.Width * 1 + Me.Col_3_Pkt.Width * 1 Then
+        If X >= Me.Location.X + Me.tabTabelle.Location.X + Me.tabPunkteKonten.Location.X + Me.grdPunkteKonten.Location.X + Me.Col_1_Pkt.Width + Me.Col_2_Pkt.Width + Me.Col_3_Pkt.Width Then
             Me.Cursor = Cursors.Hand
         Else
             Me.Cursor = Cursors.Default
@@ -37,17 +37,15 @@ Partial Public Class frmHaushaltsbuch_31
         Dim List As Integer
         Dim I As Integer
         Dim R As DataRow
-        Dim End_ As Integer
 
         ' For each selected row, the name in grid column 0 is looked up in TabellePunkteKonten.
         ' The first match fills the name label and the points box and ends the search. With no
         ' match or no selection both stay empty, which makes Hinzufuegen("Punkte") do nothing.
         For List = 0 To TabellePunkteKonten.Rows.Count - 1
             If grdPunkteKonten.IsSelected(List) = True Then
-                End_ = List
                 For I = 0 To TabellePunkteKonten.Rows.Count - 1
                     R = TabellePunkteKonten.Rows(I)
-                    If R.Item("Name") = grdPunkteKonten.Item(End_, 0) Then
+                    If R.Item("Name") = grdPunkteKonten.Item(List, 0) Then
                         Me.lblPunktekontoName.Text = R.Item("Name")
                         Me.txtPunkte.Text = R.Item("Punkte")
                         Exit Sub

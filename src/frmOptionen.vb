@@ -814,7 +814,7 @@ Public Class frmOptionen
             If TempWaehrung(i).Name = "EUR" Then
                 lstWaehrWaehr.Items.Add(TempWaehrung(i).Name)
             Else
-                lstWaehrWaehr.Items.Add(TempWaehrung(i).Name & "                 (" & CDate(TempWaehrung(i).Datum) & ")")
+                lstWaehrWaehr.Items.Add(TempWaehrung(i).Name & "                 (" & TempWaehrung(i).Datum & ")")
             End If
         Next i
 

@@ -90,9 +90,9 @@ Public Class frmWaehrRechner
         lblAusgabe.Text = Format(Ausgabe, "0.00")
         'Hinweistext festlegen
         If EinWaehrung.Datum <= AusWaehrung.Datum Then
-            lblInfo.Text = "Umrechnungskurs vom " & CDate(EinWaehrung.Datum)
+            lblInfo.Text = "Umrechnungskurs vom " & EinWaehrung.Datum
         Else
-            lblInfo.Text = "Umrechnungskurs vom " & CDate(AusWaehrung.Datum)
+            lblInfo.Text = "Umrechnungskurs vom " & AusWaehrung.Datum
         End If
     End Sub
 End Class

@@ -22,7 +22,7 @@ Module mdlBerechnung
                     End If
                 Next u
                 ' 0 here means no name matched, or the stored factor is zero.
-                If ergebnisEinzeln = 0D Then
+                If ergebnisEinzeln = 0 Then
                     Ergebnis = -1
                     Exit For
                 Else
@@ -62,7 +62,7 @@ Module mdlBerechnung
                             Exit For
                         End If
                     Next u
-                    If ergebnisEinzeln = 0D Then
+                    If ergebnisEinzeln = 0 Then
                         Ergebnis = -1
                         Exit For
                     Else
