@@ -60,16 +60,16 @@ Partial Public Class frmHaushaltsbuch_31
         lblTabEinZwischenSumme.Text = "0.00"
         lblTabAusFixZwischenSumme.Text = "0.00"
         lblTabAusVarZwischenSumme.Text = "0.00"
-        ' The limited version shows logo image 0 and locks the shopping list and the fourth tab
+        ' The limited version shows logo image 0 and locks the shopping list and the points tab
         ' page. The full version shows image 1 and unlocks both.
         If StandardEinstellungen.Vollversion = False Then
             picLogoHaupt.Image = ImgListLogo.Images(0)
             mnuEinkListe.Enabled = False
-            tabTabelle.TabPages(3).Enabled = False
+            tabPunkteKonten.Enabled = False
         Else
             picLogoHaupt.Image = ImgListLogo.Images(1)
             mnuEinkListe.Enabled = True
-            tabTabelle.TabPages(3).Enabled = True
+            tabPunkteKonten.Enabled = True
         End If
     End Sub
 
@@ -196,7 +196,7 @@ Partial Public Class frmHaushaltsbuch_31
         If StandardEinstellungen.Vollversion Then
             ' Load reads all files back in, so everything is written first, as at closing.
             ' Rerunning Load then rebinds the grids and switches the logo, the shopping list and
-            ' the fourth tab page to the full version.
+            ' the points tab page to the full version.
             frmHaushaltsbuch_31_Closing(sender, Nothing)
             frmHaushaltsbuch_31_Load(sender, e)
         End If

@@ -131,9 +131,9 @@ Partial Public Class frmHaushaltsbuch_31
 
     'Verwalten
     Private Sub cmdVerwalten_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdVerwalten.Click
-        ' Opens the options dialog modally on its third tab.
+        ' Opens the options dialog modally on its points accounts' tab.
         Dim frm As New frmOptionen
-        frm.tabOptionen.SelectedIndex = 2
+        frm.tabOptionen.SelectedTab = frm.tabPunkte
         ' The options rebuild the rows of TabellePunkteKonten, which Mono's DataGrid must not be
         ' bound to meanwhile (see Hinzufuegen).
         grdPunkteKonten.DataSource = Nothing
@@ -241,8 +241,7 @@ Partial Public Class frmHaushaltsbuch_31
                 End If
             End If
 
-            ' Shows the table that receives the row: 0 income, 1 fixed, 2 variable expenses.
-            Me.tabTabelle.SelectedIndex = 0                                                                 'Eintragung der Daten in die Tabelle
+            Me.tabTabelle.SelectedTab = Me.tabEinnahmen                                                     'Eintragung der Daten in die Tabelle
             R = TabelleEinnahmen.NewRow
             R.Item("Kategorie") = Me.cmbEinKat.Text
             R.Item("Unterkategorie") = Me.cmbEinUntKat.Text
@@ -289,7 +288,7 @@ Partial Public Class frmHaushaltsbuch_31
                     End If
                 End If
 
-                Me.tabTabelle.SelectedIndex = 1                                                             'Eintragung der Daten in die Tabelle
+                Me.tabTabelle.SelectedTab = Me.tabAusgabenFix                                               'Eintragung der Daten in die Tabelle
                 R = TabelleAusgabenFix.NewRow
                 R.Item("Kategorie") = Me.cmbAusKat.Text
                 R.Item("Unterkategorie") = Me.cmbAusUntKat.Text
@@ -312,7 +311,7 @@ Partial Public Class frmHaushaltsbuch_31
             ElseIf Me.rdbAusVar.Checked = True Then                                                         'Ausgabe-Variable Kosten
 
                 ' Variable expenses store no default amount in their category.
-                Me.tabTabelle.SelectedIndex = 2                                                             'Eintragung der Daten in die Tabelle
+                Me.tabTabelle.SelectedTab = Me.tabAusgabenVariabel                                          'Eintragung der Daten in die Tabelle
                 R = TabelleAusgabenVar.NewRow
                 R.Item("Kategorie") = Me.cmbAusKat.Text
                 R.Item("Unterkategorie") = Me.cmbAusUntKat.Text

@@ -85,8 +85,7 @@ Public Class frmOptionen
             Swap_TabPunkteKonten(TempTabPunkte, TabellePunkteKonten)
             Show_PunkteKonten()
         End If
-        ' TabPages(2) is tabPunkte, the third page added in InitializeComponent.
-        If Not StandardEinstellungen.Vollversion Then tabOptionen.TabPages(2).Enabled = False
+        If Not StandardEinstellungen.Vollversion Then tabPunkte.Enabled = False
 
     End Sub
 
@@ -176,13 +175,13 @@ Public Class frmOptionen
 
     Private Sub txtKateg_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtKateg.KeyPress
         'Return-Taste in der Kategorien-Textbox: Eingabe hinzufügen
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             cmdKatHinzfg_Click(sender, e)
         End If
     End Sub
     Private Sub txtUntkat_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUntkat.KeyPress
         'Return-Taste in der Unterkategorien-Textbox: Eingabe hinzufügen
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             cmdKatHinzfg_Click(sender, e)
         End If
     End Sub
@@ -635,14 +634,14 @@ Public Class frmOptionen
 
     Private Sub txtWaehrFaktor_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtWaehrFaktor.KeyPress
         'Return-Taste in der Faktor-Textbox: Währung hinzufügen
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             cmdWaehrHinzfg_Click(sender, e)
         End If
     End Sub
 
     Private Sub txtWaehrName_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtWaehrName.KeyPress
         'Return-Taste in der Waehrung-Textbox: Währung hinzufügen
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             cmdWaehrHinzfg_Click(sender, e)
         End If
     End Sub
@@ -703,11 +702,11 @@ Public Class frmOptionen
 
     Private Sub txtPunkteName_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPunkteName.KeyPress
         'Return-Taste in der Name-Textbox bewirkt ein Weiterspringen zum Link-Textfeld:
-        If e.KeyChar = Chr(13) Then txtPunkteLink.Focus()
+        If e.KeyChar = Chr(Keys.Enter) Then txtPunkteLink.Focus()
     End Sub
     Private Sub txtPunkteLink_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPunkteLink.KeyPress
         'Return-Taste in der Link-Textbox bewirkt, dass das Konto hinzugefügt wird:
-        If e.KeyChar = Chr(13) Then cmdPunkteHinzufuegen_Click(sender, e)
+        If e.KeyChar = Chr(Keys.Enter) Then cmdPunkteHinzufuegen_Click(sender, e)
     End Sub
 
     Private Sub lnkPunkteInfo_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkPunkteInfo.LinkClicked
