@@ -56,9 +56,9 @@ Module mdlKontrollFunkt
         ' Another Dir call with a pattern in between would restart it.
         Dateiname = Dir("Source\HBDaten\*.hb")
         If Dateiname = "" Then Exit Sub
-        'and begin the loop
+        'Schleife beginnen
 
-        'The erste File
+        'Die erste Datei
         Buffer = New System.IO.FileStream("Source\HBDaten\" & Dateiname, System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Read)
         Input = New System.IO.BinaryReader(Buffer)
         Try
@@ -66,8 +66,7 @@ Module mdlKontrollFunkt
             ' Only that exception counts as empty; others propagate.
             Input.ReadString()
         Catch ex As EndOfStreamException
-            ' The reader is closed before File.Delete, because the open stream keeps the file in
-            ' use.
+            ' The reader is closed before Kill, because the open stream keeps the file in use.
             Input.Close()
             Kill("Source\HBDaten\" & Dateiname)
         Finally
